@@ -1,0 +1,50 @@
+Partial Class frmInputPK
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbKetEks As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents btHelp As System.Windows.Forms.Button
+    Friend WithEvents txtDokEks As System.Windows.Forms.TextBox
+    Friend WithEvents txtDtlTransEks As System.Windows.Forms.TextBox
+    Friend WithEvents btnSimpan As System.Windows.Forms.Button
+    Friend WithEvents dtPEB As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtNmWPEks As System.Windows.Forms.TextBox
+    Friend WithEvents txtPPnBM As System.Windows.Forms.TextBox
+    Friend WithEvents btKeluar As System.Windows.Forms.Button
+    Friend WithEvents txtPPN As System.Windows.Forms.TextBox
+    Friend WithEvents txtDPP As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txtNoPEB As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lbBln2 As System.Windows.Forms.Label
+    Friend WithEvents lbBln1 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lbThMasa As System.Windows.Forms.Label
+    Friend WithEvents lbRev As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents txtGantiDok As System.Windows.Forms.TextBox
+    Friend WithEvents dtDok As System.Windows.Forms.DateTimePicker
+    Friend WithEvents chkTin As System.Windows.Forms.CheckBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents cbDokC As System.Windows.Forms.ComboBox
+    Friend WithEvents cbDok As System.Windows.Forms.ComboBox
+    Friend WithEvents txtNamaWP As System.Windows.Forms.TextBox
+    Friend WithEvents dokC3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDok3 As System.Windows.Forms.TextBox
+    Friend WithEvents cbJnsTrans As System.Windows.Forms.ComboBox
+    Friend WithEvents dokC2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtJnsTrans As System.Windows.Forms.TextBox
+    Friend WithEvents pnTrans2 As System.Windows.Forms.Panel
+    Friend WithEvents txtDok2 As System.Windows.Forms.TextBox
+    Friend WithEvents dokC1 As System.Windows.Forms.TextBox
+End Class
