@@ -2,6 +2,10 @@ Partial Public Class frmInduk
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label122 As System.Windows.Forms.Label
+    Private ms1, ms2, msTh, rev As String
+    Private flag_puku, flag_ku As Integer
+    Private prsnIIc1, prsnIIc2 As Double
+    Private jmlIc, ppnIIa1, ppnIIa2, ppnIIa3, ppnIIc1, ppnIIc2, ppnIIc3, ppnIId3, ppnbmIVc, ppnbmIVe As Double
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
     End Sub

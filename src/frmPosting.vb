@@ -9,7 +9,7 @@ Public Class frmPosting
     ''' ms1 and ms2 become zero-based SelectedIndex values in Load. An index outside 0 to 11 throws
     ''' there and disables posting.
     ''' </summary>
-    Public Shadows Function ShowDialog(ByVal ms1 As String, ByVal ms2 As String, ByVal msTh As String, ByVal rev As String) As DialogResult
+    Public Overloads Function ShowDialog(ByVal ms1 As String, ByVal ms2 As String, ByVal msTh As String, ByVal rev As String) As DialogResult
         inpMS1 = ms1
         inpMS2 = ms2
         inpTH = msTh

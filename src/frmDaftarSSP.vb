@@ -1,0 +1,4 @@
+Public Class frmDaftarSSP
+    Inherits System.Windows.Forms.Form
+
+End Class

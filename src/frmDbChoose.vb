@@ -1,0 +1,4 @@
+Public Class frmDbChoose
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Public Class frmInfo
+    Inherits System.Windows.Forms.Form
+
+End Class

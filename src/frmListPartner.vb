@@ -1,0 +1,4 @@
+Public Class frmListPartner
+    Inherits System.Windows.Forms.Form
+
+End Class

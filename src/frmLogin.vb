@@ -1,0 +1,4 @@
+Public Class frmLogin
+    Inherits System.Windows.Forms.Form
+
+End Class

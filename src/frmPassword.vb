@@ -1,0 +1,4 @@
+Public Class frmPassword
+    Inherits System.Windows.Forms.Form
+
+End Class

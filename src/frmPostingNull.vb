@@ -1,0 +1,4 @@
+Public Class frmPostingNull
+    Inherits System.Windows.Forms.Form
+
+End Class

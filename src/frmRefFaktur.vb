@@ -1,0 +1,4 @@
+Public Class frmRefFaktur
+    Inherits System.Windows.Forms.Form
+
+End Class

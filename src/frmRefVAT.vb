@@ -1,0 +1,4 @@
+Public Class frmRefVAT
+    Inherits System.Windows.Forms.Form
+
+End Class
