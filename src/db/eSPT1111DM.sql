@@ -193,7 +193,7 @@ CREATE TABLE trx_induk_dm (
     iiopti11 INTEGER DEFAULT 0,
     iiopti12 INTEGER DEFAULT 0,
     iiopti21 INTEGER DEFAULT 0,
-    iimspjk TEXT COLLATE NOCASE DEFAULT '  -    ',
+    iiimspjk TEXT COLLATE NOCASE DEFAULT '  -    ',
     iiopti22 INTEGER DEFAULT 0,
     iiopti17c INTEGER DEFAULT 0,
     iiopti17cab INTEGER DEFAULT 0,

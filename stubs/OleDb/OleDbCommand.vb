@@ -38,6 +38,12 @@ Namespace Global.System.Data.OleDb
                        End Function)
         End Function
 
+        ''' <summary>The first column of the first row of the last statement, or Nothing.</summary>
+        Public Function ExecuteScalar() As Object
+            Dim r As OleDbDataReader = ExecuteReader()
+            Return If(r.Rows.Count > 0 AndAlso r.Names.Count > 0, r.Rows(0)(0), Nothing)
+        End Function
+
         ' Runs each statement; the last one through last, the others as non-queries.
         Private Function Run(ByVal last As Func(Of SqliteCommand, OleDbDataReader)) As OleDbDataReader
             If Connection Is Nothing Then Throw New InvalidOperationException("The command has no Connection.")

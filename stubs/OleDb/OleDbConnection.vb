@@ -52,6 +52,10 @@ Namespace Global.System.Data.OleDb
             Close()
         End Sub
 
+        Public Function CreateCommand() As OleDbCommand
+            Return New OleDbCommand("", Me)
+        End Function
+
         Friend ReadOnly Property Sqlite As SqliteConnection
             Get
                 If _db Is Nothing Then Throw New InvalidOperationException("The command requires an open and available Connection. The connection's current state is closed.")
