@@ -59,12 +59,12 @@ Public Class DatabaseTests
         TestDb.Make(login:=False)
         Dim retMsg As String = "", errMsg As String = ""
         ' The database ships without a profile: the password is accepted and the program is told so.
-        Assert.False(F_LOGIN("admin", "admin", retMsg, errMsg))
+        Assert.False(F_LOGIN("ADMINISTRATOR", "admin", retMsg, errMsg))
         Assert.Equal("0", errMsg)
         Assert.Equal("ProfileNull", retMsg)
 
         AddProfile()
-        Assert.True(F_LOGIN("admin", "admin", retMsg, errMsg))
+        Assert.True(F_LOGIN("ADMINISTRATOR", "admin", retMsg, errMsg))
         Assert.Equal("010000000000000", V_NPWP)
         Assert.Equal("PT CONTOH", V_NMWP)
         Assert.Equal("1", V_BK1)
@@ -77,9 +77,9 @@ Public Class DatabaseTests
         TestDb.Make(login:=False)
         AddProfile()
         Dim retMsg As String = "", errMsg As String = ""
-        Assert.False(F_LOGIN("admin", "salah", retMsg, errMsg))
+        Assert.False(F_LOGIN("ADMINISTRATOR", "salah", retMsg, errMsg))
         Assert.Equal("Password tidak sesuai.", retMsg)
-        Assert.False(F_LOGIN("admin", "ADMIN", retMsg, errMsg))
+        Assert.False(F_LOGIN("ADMINISTRATOR", "ADMIN", retMsg, errMsg))
         Assert.Equal("Password tidak sesuai.", retMsg)
     End Sub
 
@@ -220,7 +220,7 @@ Public Class DatabaseTests
         ' The program compares numbers with text, e.g. reader("fg_locked") <> "1".
         Assert.True(r(4) = "0")
         ' Text compares without case, as in Access.
-        Assert.Equal(1, TestDb.Scalar("SELECT COUNT(1) FROM ref_user WHERE uname = 'ADMIN'"))
+        Assert.Equal(1, TestDb.Scalar("SELECT COUNT(1) FROM ref_user WHERE uname = 'administrator'"))
     End Sub
 
     <Fact>

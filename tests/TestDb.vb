@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>
 ''' Makes a new database from the program's own src/db/eSPT1111DM.sql, opens it through
-''' F_CONNECT_DB and logs in as the shipped user.
+''' F_CONNECT_DB and logs in as the shipped user (ADMINISTRATOR, admin).
 ''' </summary>
 Public Module TestDb
 
@@ -27,7 +27,7 @@ Public Module TestDb
         Exec(IO.File.ReadAllText(ScriptPath))
         If login Then
             Dim retMsg As String = ""
-            F_LOGIN("admin", "admin", retMsg, errMsg)
+            F_LOGIN("ADMINISTRATOR", "admin", retMsg, errMsg)
             Assert.Equal("0", errMsg)
         End If
         Return file

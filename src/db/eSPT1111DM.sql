@@ -250,7 +250,7 @@ CREATE TABLE trx_fp_counter (
 
 -- Reference rows.
 
-INSERT INTO ref_user (uname, upwd, uaktif, nm_user, nip_user, kdgroup) VALUES ('admin', 'admin', 1, 'Administrator', '', 1);
+INSERT INTO ref_user (uname, upwd, uaktif, nm_user, nip_user, kdgroup) VALUES ('ADMINISTRATOR', 'admin', 1, 'Administrator', '', 1);
 
 INSERT INTO ref_trans (id_transaksi, no_trans, nm_transaksi, jns_trans) VALUES
     (1, 'B1', 'Impor BKP dan Pemanfaatan BKP Tidak Berwujud / JKP dari Luar Daerah Pabean', 'PM'),
