@@ -631,7 +631,7 @@ Partial Public Class csvFaktur
 
             Dim objWriter As New System.IO.StreamWriter(path, False)
             objWriter.WriteLine("Kode Pajak;Kode Status;Kode Dokumen;Flag VAT;NPWP / Nomor Paspor;Nama Lawan Transaksi;Nomor Faktur / Dokumen;Jenis Dokumen;Nomor Faktur Pengganti / Retur;Jenis Dokumen Dokumen Pengganti / Retur;Tanggal Faktur / Dokumen;Tanggal SSP;Masa Pajak;Tahun Pajak;Pembetulan;DPP;PPN;PPnBM")
-            objWriter.WriteLine(strClient)
+            objWriter.Write(strClient)
             pb1.Value = pb1.Value + 1
             objWriter.Flush()
             objWriter.Close()
