@@ -317,7 +317,7 @@ Public Class csv
                             ' For these document types jns_dok2 is appended with no separator, so
                             ' both form one field.
                             If .Item("jns_dok") = "2" Or .Item("jns_dok") = "4" Or .Item("jns_dok") = "5" Then
-                                dt_detil += .Item("jns_dok2")
+                                dt_detil &= .Item("jns_dok2")
                             End If
                             dt_detil += ";" & _
                             .Item("npwp_or_tin") & ";" & _
@@ -337,7 +337,7 @@ Public Class csv
                             .Item("jns_dok")
                             ' Same rule as form A, with types 4, 6 and 7.
                             If .Item("jns_dok") = "4" Or .Item("jns_dok") = "6" Or .Item("jns_dok") = "7" Then
-                                dt_detil += .Item("jns_dok2")
+                                dt_detil &= .Item("jns_dok2")
                             End If
                             dt_detil += ";" & _
                             .Item("nama") & ";" & _
