@@ -419,8 +419,9 @@ Partial Public Class frmInduk
                 If sqlReader.HasRows Then
                     sqlReader.Read()
                     txIIc1prsn.Text = sqlReader("prsn_barang")
-
+                    prsnIIc1 = sqlReader("prsn_barang")
                     txIIc2prsn.Text = sqlReader("prsn_jasa")
+                    prsnIIc2 = sqlReader("prsn_jasa")
 
 
                 Else

@@ -95,6 +95,7 @@ Public Class frmMain
         Dim frm As New frmSettingSPT
         ' This is the same form as in Hapus SPT, opened with True; that handler passes False.
         frm.ShowDialog(True)
+        enableMenu(True)
         frm.Dispose()
         frm = Nothing
     End Sub
