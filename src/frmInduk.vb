@@ -314,7 +314,7 @@ Partial Public Class frmInduk
 
 
                 kota.Text = sqlReader("tempatspt")
-                tglSPT.Text = sqlReader("tglspt")
+                tglSPT.Value = sqlReader("tglspt")
 
                 ' OPTKUASA "0" selects pkp. Any other value selects kuasa.
                 If sqlReader("OPTKUASA") = "0" Then

@@ -23,14 +23,20 @@ Public Class SptTests
                     dpp & ", " & dpp / 10 & ", " & ppnbm & ", '', 0, 0, 0, 'admin', '05/05/2024')")
     End Sub
 
+    ''' <summary>Runs the action on the dialog from its own message loop, where its message boxes get answered.</summary>
+    Private Shared Function Later(ByVal act As Action(Of Form)) As Action(Of Form)
+        Return Sub(f) f.BeginInvoke(New MethodInvoker(Sub() act(f)))
+    End Function
+
     Private Shared Function Val(ByVal sql As String) As String
-        Return "" & TestDb.Scalar(sql)
+        ' Whole amounts without the ".0" that the database gives doubles.
+        Return Text.RegularExpressions.Regex.Replace("" & TestDb.Scalar(sql), "\.0\b", "")
     End Function
 
     ''' <summary>Posts through frmPosting as frmMain opens it; returns the messages shown.</summary>
     Private Shared Function PostViaMenu(ByVal main As frmMain, ByVal bln As Integer, ByVal rev As String, Optional ByVal counts As List(Of String) = Nothing) As List(Of String)
         Using ui As New UI
-            ui.OnDialog(Sub(f)
+            ui.OnDialog(Later(Sub(f)
                             Dim p = DirectCast(f, frmPosting)
                             p.txtTh.Text = "2024"
                             p.txtRev.Text = rev
@@ -38,7 +44,7 @@ Public Class SptTests
                             If counts IsNot Nothing Then counts.AddRange({p.lbJumPK.Text, p.lbJumPM.Text, p.btPosting.Enabled.ToString})
                             p.btPosting.PerformClick()
                             p.btExit.PerformClick()
-                        End Sub)
+                        End Sub))
             main.BuatSPTPPN1111DMToolStripMenuItem.Enabled = True
             main.InputDataToolStripMenuItem.Enabled = True
             main.BuatSPTPPN1111DMToolStripMenuItem.PerformClick()
@@ -49,14 +55,14 @@ Public Class SptTests
     Private Shared Function ChooseSpt(ByVal main As frmMain, ByVal item As ToolStripMenuItem, ByVal bln As Integer, ByVal rev As String,
                                       ParamArray answers() As DialogResult) As List(Of String)
         Using ui As New UI(answers)
-            ui.OnDialog(Sub(f)
+            ui.OnDialog(Later(Sub(f)
                             Dim s = DirectCast(f, frmSettingSPT)
                             s.cbMasa1.SelectedIndex = bln - 1
                             s.txtTh.Text = "2024"
                             s.txtRev.Text = rev
                             s.btOK.PerformClick()
                             If s.Visible Then s.btExit.PerformClick()
-                        End Sub)
+                        End Sub))
             item.Enabled = True
             item.PerformClick()
             Return ui.Messages
@@ -102,7 +108,10 @@ Public Class SptTests
         ' From frmDaftarFaktur: zero-based months; Yes after a posting.
         Faktur(6, 0, "PK", 5, "010.000-24.00000001", 1000000, 0)
         Using ui As New UI
-            ui.OnDialog(Sub(f) DirectCast(f, frmPosting).btPosting.PerformClick() : DirectCast(f, frmPosting).btExit.PerformClick())
+            ui.OnDialog(Later(Sub(f)
+                            DirectCast(f, frmPosting).btPosting.PerformClick()
+                            DirectCast(f, frmPosting).btExit.PerformClick()
+                        End Sub))
             Assert.Equal(DialogResult.Yes, New frmPosting().ShowDialog(5, 5, "2024", "0"))
         End Using
         Dim id As String = Val("SELECT id FROM trx_header_spt WHERE masa_bln1 = 6 AND rev = 0")
@@ -143,13 +152,13 @@ Public Class SptTests
         Using ui As New UI
             For Each bln In {1, 1, 2}
                 Dim b As Integer = bln
-                ui.OnDialog(Sub(f)
+                ui.OnDialog(Later(Sub(f)
                                 Dim p = DirectCast(f, frmPostingNull)
                                 p.cbMasa1.SelectedIndex = b - 1
                                 p.txtTh.Text = "2024"
                                 p.btPosting.PerformClick()
                                 p.btExit.PerformClick()
-                            End Sub)
+                            End Sub))
                 main.SPTNonTransaksiToolStripMenuItem.PerformClick()
             Next
             Assert.Equal({"SPT berhasil dibuat.", "SPT Masa Pajak ini sudah ada.",
@@ -218,7 +227,8 @@ Public Class SptTests
             Dim f As New frmInduk
             f.Show()
             Assert.Empty(ui.Messages)
-            Assert.Equal("1.000.000", f.txIa.Text)
+            Assert.Equal("1000000", f.txIa.Text)
+            Assert.Equal("100.000", f.txIIa1.Text)
             Assert.Equal("70", f.txIIc1prsn.Text)
             Assert.Equal("30.000", f.txIIe.Text)
 
@@ -238,6 +248,32 @@ Public Class SptTests
             Assert.Equal("2.000.000", f.txIa.Text)
             f.Close()
         End Using
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub IndukOfARevisionShowsThePreviousBalanceAndComputesTheCorrectedOne()
+        MakeDb()
+        Faktur(3, 0, "PK", 5, "010.000-24.00000001", 1000000, 0)
+        Dim main As New frmMain
+        PostViaMenu(main, 3, "0")
+        PostViaMenu(main, 3, "1")
+        V_ID_SPT_OPEN = Val("SELECT id FROM trx_header_spt WHERE rev = 1")
+        Using ui As New UI
+            Dim f As New frmInduk
+            f.Show()
+            Assert.Empty(ui.Messages)
+            Assert.EndsWith("Rp. 30.000", f.Label122.Text)
+            Assert.True(f.txIIf.Enabled)
+            f.txIIf.Text = "10000"
+            f.hitungKBLB3()
+            Assert.Equal("20.000", f.txIIg.Text)
+            f.TabControl1.SelectedIndex = 4
+            f.btSimpan.PerformClick()
+            Assert.Equal({"Data berhasil disimpan."}, ui.Messages)
+            f.Close()
+        End Using
+        Assert.Equal("10000 20000 1", Val("SELECT iif || ' ' || iig || ' ' || kblb FROM trx_induk_dm WHERE id_spt = " & V_ID_SPT_OPEN))
         main.Dispose()
     End Sub
 
@@ -267,21 +303,22 @@ Public Class SptTests
     Public Sub PersenShowsAndSavesTheProfilesPercentages()
         MakeDb(1, 1)
         Dim main As New frmMain
+        Dim shown As String = ""
         Using ui As New UI
-            ui.OnDialog(Sub(f)
+            ui.OnDialog(Later(Sub(f)
                             Dim p = DirectCast(f, frmPersen)
-                            Assert.Equal("80", p.txPrsnBrng.Text)
-                            Assert.True(p.cbKu.Checked)
+                            shown = p.txPrsnBrng.Text & " " & p.txPrsnJs.Text & " " & p.cbKu.Checked
                             p.btnUbah.PerformClick()
                             p.txPrsnBrng.Text = "150"
                             p.btnSimpan.PerformClick()
                             p.txPrsnBrng.Text = "85"
                             p.btnSimpan.PerformClick()
                             p.btnKeluar.PerformClick()
-                        End Sub)
+                        End Sub))
             main.SettingNilaiPersenToolStripMenuItem.PerformClick()
             Assert.Equal({"Nilai Persen Penyerahan Barang Harus Diisi 0 s.d. 100.", "Data Berhasil disimpan."}, ui.Messages)
         End Using
+        Assert.Equal("80 0 True", shown)
         Assert.Equal("85 70", Val("SELECT (SELECT prsn_barang FROM ref_persen_puku WHERE id_prsn = 2) || ' ' || (SELECT prsn_barang FROM ref_persen_puku WHERE id_prsn = 0)"))
         main.Dispose()
     End Sub
