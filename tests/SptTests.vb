@@ -11,7 +11,7 @@ Public Class SptTests
                     "flagppnbm, flagpuku, flagku, flagfaktur, th1, th2) VALUES ('012345678901000', 'PT CONTOH', 'JL. MERDEKA', '021', '0812', '4711', " &
                     "'JAKARTA', 'BUDI', 'DIREKTUR', 'BUDI', 'DIREKTUR', 0, " & flagpuku & ", " & flagku & ", 0, 1, 12)")
         Dim retMsg As String = "", errMsg As String = ""
-        F_LOGIN("admin", "admin", retMsg, errMsg)
+        F_LOGIN("ADMINISTRATOR", "admin", retMsg, errMsg)
         V_ID_SPT_OPEN = Nothing
     End Sub
 
