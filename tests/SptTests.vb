@@ -28,7 +28,7 @@ Public Class SptTests
         Return Sub(f) f.BeginInvoke(New MethodInvoker(Sub() act(f)))
     End Function
 
-    Private Shared Function Val(ByVal sql As String) As String
+    Private Shared Function Q(ByVal sql As String) As String
         ' Whole amounts without the ".0" that the database gives doubles.
         Return Text.RegularExpressions.Regex.Replace("" & TestDb.Scalar(sql), "\.0\b", "")
     End Function
@@ -46,7 +46,6 @@ Public Class SptTests
                             p.btExit.PerformClick()
                         End Sub))
             main.BuatSPTPPN1111DMToolStripMenuItem.Enabled = True
-            main.InputDataToolStripMenuItem.Enabled = True
             main.BuatSPTPPN1111DMToolStripMenuItem.PerformClick()
             Return ui.Messages
         End Using
@@ -81,14 +80,14 @@ Public Class SptTests
         Assert.Equal({"SPT berhasil dibuat."}, PostViaMenu(main, 3, "0", counts))
         Assert.Equal({"2", "1", "True"}, counts)
 
-        Dim id As String = Val("SELECT id FROM trx_header_spt WHERE masa_bln1 = 3 AND masa_bln2 = 3 AND masa_thn = 2024 AND rev = 0")
-        Assert.Equal("1 12", Val("SELECT th_bk1 || ' ' || th_bk2 FROM trx_header_spt WHERE id = " & id))
+        Dim id As String = Q("SELECT id FROM trx_header_spt WHERE masa_bln1 = 3 AND masa_bln2 = 3 AND masa_thn = 2024 AND rev = 0")
+        Assert.Equal("1 12", Q("SELECT th_bk1 || ' ' || th_bk2 FROM trx_header_spt WHERE id = " & id))
         ' I.A = 1.500.000, II.A.1 = 10% = 150.000, II.C.1 = 70% of it, II.E = 45.000 kurang bayar.
         Assert.Equal("1500000 1500000 150000 150000 70 105000 105000 45000 1 20000 20000",
-                     Val("SELECT iadpp || ' ' || icjml || ' ' || iia1 || ' ' || iia3 || ' ' || iic1prsn || ' ' || iic1 || ' ' || iic3 || ' ' || iie || ' ' || kblb || ' ' || ivjmla || ' ' || ivjmlc FROM trx_induk_dm WHERE id_spt = " & id))
-        Assert.Equal("1, 1, 0,0", Val("SELECT opsi1 || ' ' || opsi2 || ' ' || opsi3 FROM trx_induk_lamp WHERE id_spt = " & id))
-        Assert.Equal("3", Val("SELECT COUNT(*) FROM trx_bukti_potong WHERE masa_bln1 = 3 AND fg_posting = 1"))
-        Assert.Equal("0", Val("SELECT COUNT(*) FROM trx_bukti_potong WHERE masa_bln1 = 4 AND fg_posting = 1"))
+                     Q("SELECT iadpp || ' ' || icjml || ' ' || iia1 || ' ' || iia3 || ' ' || iic1prsn || ' ' || iic1 || ' ' || iic3 || ' ' || iie || ' ' || kblb || ' ' || ivjmla || ' ' || ivjmlc FROM trx_induk_dm WHERE id_spt = " & id))
+        Assert.Equal("1, 1, 0,0", Q("SELECT opsi1 || ' ' || opsi2 || ' ' || opsi3 FROM trx_induk_lamp WHERE id_spt = " & id))
+        Assert.Equal("3", Q("SELECT COUNT(*) FROM trx_bukti_potong WHERE masa_bln1 = 3 AND fg_posting = 1"))
+        Assert.Equal("0", Q("SELECT COUNT(*) FROM trx_bukti_potong WHERE masa_bln1 = 4 AND fg_posting = 1"))
         main.Dispose()
     End Sub
 
@@ -103,7 +102,7 @@ Public Class SptTests
         Dim msg As String = ""
         Assert.False(New spt().postingFaktur(msg, 6, 6, "2024", "0", False))
         Assert.Equal("Data Faktur tidak ditemukan.", msg)
-        Assert.Equal("0", Val("SELECT COUNT(*) FROM trx_header_spt"))
+        Assert.Equal("0", Q("SELECT COUNT(*) FROM trx_header_spt"))
 
         ' From frmDaftarFaktur: zero-based months; Yes after a posting.
         Faktur(6, 0, "PK", 5, "010.000-24.00000001", 1000000, 0)
@@ -114,22 +113,22 @@ Public Class SptTests
                         End Sub))
             Assert.Equal(DialogResult.Yes, New frmPosting().ShowDialog(5, 5, "2024", "0"))
         End Using
-        Dim id As String = Val("SELECT id FROM trx_header_spt WHERE masa_bln1 = 6 AND rev = 0")
+        Dim id As String = Q("SELECT id FROM trx_header_spt WHERE masa_bln1 = 6 AND rev = 0")
 
         ' Posting again after a change: same SPT, figures brought up to date, own entries kept.
         TestDb.Exec("UPDATE trx_induk_dm SET iibppn = 5000 WHERE id_spt = " & id)
         Faktur(6, 0, "PK", 5, "010.000-24.00000002", 1000000, 0)
         Assert.Equal({"SPT berhasil dibuat."}, PostViaMenu(main, 6, "0"))
-        Assert.Equal("1", Val("SELECT COUNT(*) FROM trx_header_spt"))
-        Assert.Equal("2000000 5000 55000", Val("SELECT iadpp || ' ' || iibppn || ' ' || iie FROM trx_induk_dm WHERE id_spt = " & id))
+        Assert.Equal("1", Q("SELECT COUNT(*) FROM trx_header_spt"))
+        Assert.Equal("2000000 5000 55000", Q("SELECT iadpp || ' ' || iibppn || ' ' || iie FROM trx_induk_dm WHERE id_spt = " & id))
 
         ' A revision without invoices of its own takes those and the SSP of the SPT it corrects.
         TestDb.Exec("INSERT INTO trx_ssp (id_spt, jns_ssp, kdmap, kd_jns_byr, ntpn, jumbayar, tglsetor) VALUES (" & id & ", 1, '411211', '100', 'NTPN0001', 55000, '10/07/2024')")
         Assert.Equal({"SPT berhasil dibuat."}, PostViaMenu(main, 6, "1"))
-        Dim id1 As String = Val("SELECT id FROM trx_header_spt WHERE masa_bln1 = 6 AND rev = 1")
-        Assert.Equal("2", Val("SELECT COUNT(*) FROM trx_bukti_potong WHERE masa_bln1 = 6 AND rev = 1 AND fg_posting = 1"))
-        Assert.Equal("2000000 NTPN0001", Val("SELECT iadpp || ' ' || iihntpn FROM trx_induk_dm WHERE id_spt = " & id1))
-        Assert.Equal("1,1", Val("SELECT opsi3 FROM trx_induk_lamp WHERE id_spt = " & id1))
+        Dim id1 As String = Q("SELECT id FROM trx_header_spt WHERE masa_bln1 = 6 AND rev = 1")
+        Assert.Equal("2", Q("SELECT COUNT(*) FROM trx_bukti_potong WHERE masa_bln1 = 6 AND rev = 1 AND fg_posting = 1"))
+        Assert.Equal("2000000 NTPN0001", Q("SELECT iadpp || ' ' || iihntpn FROM trx_induk_dm WHERE id_spt = " & id1))
+        Assert.Equal("1,1", Q("SELECT opsi3 FROM trx_induk_lamp WHERE id_spt = " & id1))
 
         ' The CSV's checks: the SPT exists, and its kurang bayar is paid by the SSP.
         Dim kode As String = "", ntpn As String = "", ssp As String = "", ber As String = "", ok As Boolean
@@ -164,10 +163,10 @@ Public Class SptTests
             Assert.Equal({"SPT berhasil dibuat.", "SPT Masa Pajak ini sudah ada.",
                           "Masa Pajak ini mempunyai Faktur, silahkan gunakan menu Buat SPT PPN 1111 DM."}, ui.Messages)
         End Using
-        Dim id As String = Val("SELECT id FROM trx_header_spt WHERE masa_bln1 = 1 AND masa_thn = 2024 AND rev = 0")
-        Assert.Equal("0,", Val("SELECT opsi1 FROM trx_induk_lamp WHERE id_spt = " & id))
-        Assert.Equal("0", Val("SELECT COUNT(*) FROM trx_induk_dm"))
-        Assert.Equal("1", Val("SELECT COUNT(*) FROM trx_header_spt"))
+        Dim id As String = Q("SELECT id FROM trx_header_spt WHERE masa_bln1 = 1 AND masa_thn = 2024 AND rev = 0")
+        Assert.Equal("0,", Q("SELECT opsi1 FROM trx_induk_lamp WHERE id_spt = " & id))
+        Assert.Equal("0", Q("SELECT COUNT(*) FROM trx_induk_dm"))
+        Assert.Equal("1", Q("SELECT COUNT(*) FROM trx_header_spt"))
         main.Dispose()
     End Sub
 
@@ -177,7 +176,7 @@ Public Class SptTests
         Faktur(3, 0, "PK", 5, "010.000-24.00000001", 1000000, 0)
         Dim main As New frmMain
         PostViaMenu(main, 3, "0")
-        Dim id As String = Val("SELECT id FROM trx_header_spt")
+        Dim id As String = Q("SELECT id FROM trx_header_spt")
 
         Assert.Equal({"Data SPT tidak ditemukan."}, ChooseSpt(main, main.SettingSPTPPN1111DMToolStripMenuItem, 4, "0"))
         Assert.Null(V_ID_SPT_OPEN)
@@ -197,20 +196,20 @@ Public Class SptTests
         Faktur(3, 0, "PK", 5, "010.000-24.00000001", 1000000, 0)
         Dim main As New frmMain
         PostViaMenu(main, 3, "0")
-        Dim id As String = Val("SELECT id FROM trx_header_spt")
+        Dim id As String = Q("SELECT id FROM trx_header_spt")
         TestDb.Exec("INSERT INTO trx_ssp (id_spt, jns_ssp, ntpn, jumbayar) VALUES (" & id & ", 1, 'N1', 45000)")
         V_ID_SPT_OPEN = id
 
         ' No keeps it.
         ChooseSpt(main, main.HapusSPTToolStripMenuItem, 3, "0", DialogResult.No)
-        Assert.Equal("1", Val("SELECT COUNT(*) FROM trx_header_spt"))
+        Assert.Equal("1", Q("SELECT COUNT(*) FROM trx_header_spt"))
 
         Dim msgs = ChooseSpt(main, main.HapusSPTToolStripMenuItem, 3, "0", DialogResult.Yes)
         Assert.Equal("SPT berhasil dihapus.", msgs.Last)
         For Each t In {"trx_header_spt", "trx_induk_dm", "trx_induk_lamp", "trx_ssp"}
-            Assert.Equal("0", Val("SELECT COUNT(*) FROM " & t))
+            Assert.Equal("0", Q("SELECT COUNT(*) FROM " & t))
         Next
-        Assert.Equal("0", Val("SELECT SUM(fg_posting) FROM trx_bukti_potong"))
+        Assert.Equal("0", Q("SELECT SUM(fg_posting) FROM trx_bukti_potong"))
         Assert.Null(V_ID_SPT_OPEN)
         main.Dispose()
     End Sub
@@ -221,7 +220,7 @@ Public Class SptTests
         Faktur(3, 0, "PK", 5, "010.000-24.00000001", 1000000, 0)
         Dim main As New frmMain
         PostViaMenu(main, 3, "0")
-        V_ID_SPT_OPEN = Val("SELECT id FROM trx_header_spt")
+        V_ID_SPT_OPEN = Q("SELECT id FROM trx_header_spt")
 
         Using ui As New UI
             Dim f As New frmInduk
@@ -241,7 +240,7 @@ Public Class SptTests
             f.TabControl1.SelectedIndex = 4
             f.btSimpan.PerformClick()
             Assert.Equal({"Data berhasil disimpan."}, ui.Messages)
-            Assert.Equal("2000000 200000 140000 60000 1", Val("SELECT iadpp || ' ' || iia1 || ' ' || iic1 || ' ' || iie || ' ' || kblb FROM trx_induk_dm"))
+            Assert.Equal("2000000 200000 140000 60000 1", Q("SELECT iadpp || ' ' || iia1 || ' ' || iic1 || ' ' || iie || ' ' || kblb FROM trx_induk_dm"))
 
             f.txIa.Text = "5"
             f.btRefresh.PerformClick()
@@ -258,7 +257,7 @@ Public Class SptTests
         Dim main As New frmMain
         PostViaMenu(main, 3, "0")
         PostViaMenu(main, 3, "1")
-        V_ID_SPT_OPEN = Val("SELECT id FROM trx_header_spt WHERE rev = 1")
+        V_ID_SPT_OPEN = Q("SELECT id FROM trx_header_spt WHERE rev = 1")
         Using ui As New UI
             Dim f As New frmInduk
             f.Show()
@@ -273,7 +272,7 @@ Public Class SptTests
             Assert.Equal({"Data berhasil disimpan."}, ui.Messages)
             f.Close()
         End Using
-        Assert.Equal("10000 20000 1", Val("SELECT iif || ' ' || iig || ' ' || kblb FROM trx_induk_dm WHERE id_spt = " & V_ID_SPT_OPEN))
+        Assert.Equal("10000 20000 1", Q("SELECT iif || ' ' || iig || ' ' || kblb FROM trx_induk_dm WHERE id_spt = " & V_ID_SPT_OPEN))
         main.Dispose()
     End Sub
 
@@ -282,7 +281,7 @@ Public Class SptTests
         MakeDb(1, 1)
         Dim msg As String = ""
         Assert.True(New spt().postingFaktur(msg, 1, 1, "2024", "0", True))
-        V_ID_SPT_OPEN = Val("SELECT id FROM trx_header_spt")
+        V_ID_SPT_OPEN = Q("SELECT id FROM trx_header_spt")
         Using ui As New UI
             Dim f As New frmInduk
             f.Show()
@@ -296,7 +295,7 @@ Public Class SptTests
             Assert.Equal({"Data berhasil disimpan."}, ui.Messages)
             f.Close()
         End Using
-        Assert.Equal("1000000 80 80000 20000", Val("SELECT iadpp || ' ' || iic1prsn || ' ' || iic1 || ' ' || iie FROM trx_induk_dm"))
+        Assert.Equal("1000000 80 80000 20000", Q("SELECT iadpp || ' ' || iic1prsn || ' ' || iic1 || ' ' || iie FROM trx_induk_dm"))
     End Sub
 
     <Fact>
@@ -319,7 +318,7 @@ Public Class SptTests
             Assert.Equal({"Nilai Persen Penyerahan Barang Harus Diisi 0 s.d. 100.", "Data Berhasil disimpan."}, ui.Messages)
         End Using
         Assert.Equal("80 0 True", shown)
-        Assert.Equal("85 70", Val("SELECT (SELECT prsn_barang FROM ref_persen_puku WHERE id_prsn = 2) || ' ' || (SELECT prsn_barang FROM ref_persen_puku WHERE id_prsn = 0)"))
+        Assert.Equal("85 70", Q("SELECT (SELECT prsn_barang FROM ref_persen_puku WHERE id_prsn = 2) || ' ' || (SELECT prsn_barang FROM ref_persen_puku WHERE id_prsn = 0)"))
         main.Dispose()
     End Sub
 End Class
