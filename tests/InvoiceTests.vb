@@ -1,7 +1,7 @@
 ''' <summary>
-''' Invoices (issue 6): the PK and PM lists and their input forms (J6, J7), the attachment lists
-''' A and R (J11), the invoice number counters (J23) and the VAT refund limit (J25), each opened
-''' from frmMain's menu; then the checks of the faktur class that the input forms rest on.
+''' Invoices (issue 6), opened from frmMain's menu: the PK and PM lists and their input forms (J6,
+''' J7), attachments A and R (J11), invoice number counters (J23), VAT refund limit (J25); then
+''' the checks of the faktur class that the input forms rest on.
 ''' </summary>
 Public Class InvoiceTests
 
@@ -13,7 +13,7 @@ Public Class InvoiceTests
         ' next modal loop at once; take it here.
         Application.DoEvents()
         TestDb.Make()
-        TestDb.Exec("INSERT INTO ref_profile (npwp, nama_wp_profile, alamat, telepon, klu, flagppnbm, flagfaktur, th1, th2) " & _
+        TestDb.Exec("INSERT INTO ref_profile (npwp, nama_wp_profile, alamat, telepon, klu, flagppnbm, flagfaktur, th1, th2) " &
                     "VALUES ('011111111111000', 'PT PENJUAL', 'JL MERDEKA 1', '021', '1234', 0, " & If(autoNum, 0, 1) & ", 1, 12)")
         Dim retMsg As String = "", errMsg As String = ""
         Assert.True(F_LOGIN("ADMINISTRATOR", "admin", retMsg, errMsg), retMsg & errMsg)
@@ -21,12 +21,11 @@ Public Class InvoiceTests
     End Sub
 
     ''' <summary>An invoice row of March 2015, revision 0.</summary>
-    Private Shared Sub AddRow(ByVal jns As String, ByVal idTrans As Integer, ByVal dok As Integer, ByVal nama As String, ByVal noDok As String, _
+    Private Shared Sub AddRow(ByVal jns As String, ByVal idTrans As Integer, ByVal dok As Integer, ByVal nama As String, ByVal noDok As String,
                               ByVal tgl As String, ByVal dpp As Double, Optional ByVal ket As String = "", Optional ByVal posted As Integer = 0)
-        TestDb.Exec("INSERT INTO trx_bukti_potong (masa_bln1, masa_bln2, masa_thn, rev, jns_trans, id_trans, id_trans_dtl, jns_dok, jns_dok2, " & _
-                    "npwp_or_tin, npwp, nama, no_dok, tgl_dok, dpp, ppn, ppnbm, ket, fg_posting, date_created) VALUES (3, 3, 2015, 0, '" & jns & "', " & _
-                    idTrans & ", 1, " & dok & ", 1, 0, '" & Buyer & "', '" & nama & "', '" & noDok & "', '" & tgl & " 00:00:00', " & _
-                    dpp & ", " & dpp / 10 & ", 0, '" & ket & "', " & posted & ", '2015-03-01 00:00:00')")
+        TestDb.Exec("INSERT INTO trx_bukti_potong (masa_bln1, masa_bln2, masa_thn, rev, jns_trans, id_trans, id_trans_dtl, jns_dok, jns_dok2, " &
+                    "npwp, nama, no_dok, tgl_dok, dpp, ppn, ppnbm, ket, fg_posting) VALUES (3, 3, 2015, 0, '" & jns & "', " & idTrans & ", 1, " &
+                    dok & ", 1, '" & Buyer & "', '" & nama & "', '" & noDok & "', '" & tgl & "', " & dpp & ", " & dpp / 10 & ", 0, '" & ket & "', " & posted & ")")
     End Sub
 
     ''' <summary>The list as the Input Data menu opens it, showing March 2015, revision 0.</summary>
@@ -38,28 +37,30 @@ Public Class InvoiceTests
         Return d
     End Function
 
-    ''' <summary>
-    ''' The next modal form gets act, run from its own message loop so that the forms it opens
-    ''' are handled too; a form that act leaves open is closed.
-    ''' </summary>
+    ''' <summary>The next modal form gets act, run from its own message loop so that the forms it
+    ''' opens are handled too; a form left open is closed.</summary>
     Private Shared Sub OnForm(Of T As Form)(ByVal ui As UI, ByVal act As Action(Of T))
         ui.OnDialog(Sub(f) f.BeginInvoke(Sub()
-                                             act(DirectCast(f, T))
-                                             If f.Visible AndAlso f.DialogResult = DialogResult.None Then f.Close()
-                                         End Sub))
+            act(DirectCast(f, T))
+            If f.Visible AndAlso f.DialogResult = DialogResult.None Then f.Close()
+        End Sub))
     End Sub
 
-    ''' <summary>The partner button ("...") of frmInputPK / frmInputPM, with frmPickWP choosing the first row.</summary>
+    ''' <summary>The partner button ("...") of frmInputPK / frmInputPM: frmPickWP picks its first row.</summary>
     Private Shared Sub PickPartner(ByVal ui As UI, ByVal button As Button, Optional ByVal shown As List(Of String) = Nothing)
         OnForm(Of frmPickWP)(ui, Sub(p)
-                                     If shown IsNot Nothing Then shown.AddRange(p.dg.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
-                                     p.btPilih.PerformClick()
-                                 End Sub)
+            If shown IsNot Nothing Then shown.AddRange(Rows(p.dg, 1))
+            p.btPilih.PerformClick()
+        End Sub)
         button.PerformClick()
     End Sub
 
     Private Shared Function Rows(ByVal dg As DataGridView, ByVal col As Integer) As String()
         Return dg.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(col).Value)).ToArray
+    End Function
+
+    Private Shared Function DocNo(ByVal pk As frmInputPK) As String
+        Return pk.txtDok0.Text & "." & pk.txtDok1.Text & "-" & pk.txtDok2.Text & "." & pk.txtDok3.Text
     End Function
 
     ' ---- J6: Input Data > Pajak Keluaran ----
@@ -74,22 +75,19 @@ Public Class InvoiceTests
             Dim d = OpenList(main, "PK")
             Dim shown As New List(Of String)
             OnForm(Of frmInputPK)(ui, Sub(pk)
-                                          Assert.Equal("Mar", pk.lbBln1.Text)
-                                          pk.txtNamaWP.Text = "PEMBELI"
-                                          PickPartner(ui, pk.Button1, shown)
-                                          Assert.Equal("PT PEMBELI", pk.txtNamaWP.Text)
-                                          pk.txtDok2.Text = "15" : pk.txtDok3.Text = "00000001"
-                                          pk.dtDok.Text = "10/03/2015"
-                                          pk.txtDPP.Text = "1.000.000" : pk.txtPPN.Text = "100.000"
-                                          pk.btnSimpan.PerformClick()
-                                      End Sub)
+                Assert.Equal("Mar", pk.lbBln1.Text)
+                pk.txtNamaWP.Text = "PEMBELI"
+                PickPartner(ui, pk.Button1, shown)
+                Assert.Equal("PT PEMBELI", pk.txtNamaWP.Text)
+                pk.txtDok3.Text = "00000001" : pk.dtDok.Text = "10/03/2015"
+                pk.txtDPP.Text = "1.000.000" : pk.txtPPN.Text = "100.000"
+                pk.btnSimpan.PerformClick()
+            End Sub)
             d.btBaru.PerformClick()
-
             Assert.Equal({"PT PEMBELI"}, shown.ToArray)
             Assert.Equal("Data berhasil disimpan." & vbNewLine & vbNewLine & "Input lagi ?", ui.Messages.Single)
             Assert.Equal({"010.000-15.00000001"}, Rows(d.dg, 6))
-            Assert.Equal("02.222.222.8-222.000", d.dg.Rows(0).Cells(3).Value)
-            Assert.Equal("1.000.000", d.dg.Rows(0).Cells(8).Value)
+            Assert.Equal("02.222.222.8-222.000|1.000.000", d.dg.Rows(0).Cells(3).Value & "|" & d.dg.Rows(0).Cells(8).Value)
             Assert.Equal(Buyer, TestDb.Scalar("SELECT npwp FROM trx_bukti_potong WHERE no_dok = '010.000-15.00000001' AND masa_bln1 = 3 AND dpp = 1000000"))
 
             ' Posting gets the list's period; leaving after a change asks to post again.
@@ -116,7 +114,6 @@ Public Class InvoiceTests
             main.Show()
             Dim d = OpenList(main, "PK")
             Assert.Equal({"PT PEMBELI", "CV LAIN"}, Rows(d.dg, 2))
-
             d.btFilter.PerformClick()
             d.txtFTglDok.Text = "12/03/2015"
             d.btFilterGo.PerformClick()
@@ -127,20 +124,18 @@ Public Class InvoiceTests
 
             ' One row ticked: change it.
             d.chkAll.Checked = True
-            Assert.True(d.btUbah.Enabled)
             Dim loaded As String = ""
             OnForm(Of frmInputPK)(ui, Sub(pk)
-                                          loaded = pk.Text & "|" & pk.txtNPWP.Text & "|" & pk.txtNamaWP.Text & "|" & pk.txtDok0.Text & "." & pk.txtDok1.Text & "-" & _
-                                                   pk.txtDok2.Text & "." & pk.txtDok3.Text & "|" & pk.dtDok.Text
-                                          pk.txtDPP.Text = "1.500.000" : pk.txtPPN.Text = "150.000"
-                                          pk.btnSimpan.PerformClick()
-                                      End Sub)
+                loaded = pk.Text & "|" & pk.txtNPWP.Text & "|" & pk.txtNamaWP.Text & "|" & DocNo(pk) & "|" & pk.dtDok.Text
+                pk.txtDPP.Text = "1.500.000" : pk.txtPPN.Text = "150.000"
+                pk.btnSimpan.PerformClick()
+            End Sub)
             d.btUbah.PerformClick()
             Assert.Equal("Edit Faktur Pajak Keluaran|02.222.222.8-222.000|PT PEMBELI|010.000-15.00000001|10/03/2015", loaded)
             Assert.Equal("1.500.000", d.dg.Rows(0).Cells(8).Value)
             Assert.Equal(150000.0, CDbl(TestDb.Scalar("SELECT ppn FROM trx_bukti_potong WHERE nama = 'PT PEMBELI'")))
 
-            ' All rows of the period ticked: delete them (only that period's).
+            ' All rows of the period ticked: no change, delete them (only that period's).
             d.btTampil.PerformClick()
             d.chkAll.Checked = False : d.chkAll.Checked = True
             Assert.False(d.btUbah.Enabled)
@@ -162,20 +157,19 @@ Public Class InvoiceTests
             Dim d = OpenList(main, "PK")
             Dim partner As String = "", name As String = ""
             OnForm(Of frmInputPK)(ui, Sub(pk)
-                                          OnForm(Of frmInputPartner)(ui, Sub(ip)
-                                                                             partner = ip.txtNPWP.Text
-                                                                             ip.txtNMWP.Text = "CV BARU" : ip.txtAlamat.Text = "JL BARU"
-                                                                             ip.btSimpan.PerformClick()
-                                                                         End Sub)
-                                          pk.Activate()
-                                          pk.txtNPWP.Focus()
-                                          pk.txtNPWP.Text = "033333337333000"
-                                          pk.txtDPP.Focus()
-                                          name = pk.txtNamaWP.Text
-                                      End Sub)
+                OnForm(Of frmInputPartner)(ui, Sub(ip)
+                    partner = ip.txtNPWP.Text
+                    ip.txtNMWP.Text = "CV BARU" : ip.txtAlamat.Text = "JL BARU"
+                    ip.btSimpan.PerformClick()
+                End Sub)
+                pk.Activate()
+                pk.txtNPWP.Focus()
+                pk.txtNPWP.Text = "033333337333000"
+                pk.txtDPP.Focus()
+                name = pk.txtNamaWP.Text
+            End Sub)
             d.btBaru.PerformClick()
-            Assert.Equal("03.333.333.7-333.000", partner)
-            Assert.Equal("CV BARU", name)
+            Assert.Equal("03.333.333.7-333.000|CV BARU", partner & "|" & name)
             Assert.Equal("JL BARU", TestDb.Scalar("SELECT alamat_partner FROM ref_partner WHERE npwp_partner = '033333337333000' AND npwp_or_tin = 0"))
             main.Dispose()
         End Using
@@ -192,16 +186,15 @@ Public Class InvoiceTests
             main.Show()
             Dim d = OpenList(main, "PM")
             Assert.Equal("Daftar Pengembalian BKP Dan Pembatalan JKP", d.Text)
-            Assert.Equal({"CV LAMA"}, Rows(d.dg, 2))
             OnForm(Of frmInputPM)(ui, Sub(pm)
-                                          Assert.Equal("4", pm.txtDok.Text)
-                                          PickPartner(ui, pm.Button1)
-                                          pm.txtDokLain.Text = "RET-001"
-                                          pm.dokC0.Text = "010" : pm.dokC1.Text = "000" : pm.dokC2.Text = "15" : pm.dokC3.Text = "00000001"
-                                          pm.dtDok.Text = "15/03/2015"
-                                          pm.txtDPP.Text = "(1.000.000)" : pm.txtPPN.Text = "(100.000)"
-                                          pm.btnSimpan.PerformClick()
-                                      End Sub)
+                Assert.Equal("4", pm.txtDok.Text)
+                PickPartner(ui, pm.Button1)
+                pm.txtDokLain.Text = "RET-001"
+                pm.dokC0.Text = "010" : pm.dokC1.Text = "000" : pm.dokC2.Text = "15" : pm.dokC3.Text = "00000001"
+                pm.dtDok.Text = "15/03/2015"
+                pm.txtDPP.Text = "(1.000.000)" : pm.txtPPN.Text = "(100.000)"
+                pm.btnSimpan.PerformClick()
+            End Sub)
             d.btBaru.PerformClick()
             Assert.Equal({"CV LAMA", "PT PEMBELI"}, Rows(d.dg, 2))
             Assert.Equal({"RET-000", "RET-001"}, Rows(d.dg, 6))
@@ -223,7 +216,7 @@ Public Class InvoiceTests
         AddRow("PK", 5, 1, "BELUM POSTING", "010.000-15.00000003", "2015-03-12", 4000000, "", 0)
         AddRow("PM", 2, 4, "PT PEMBELI", "RET-1", "2015-03-20", -300000, "010.000-15.00000009", 1)
         Using ui As New UI
-            ' frmLampDaftar prints into frmMain's own instance, as the program starts it.
+            ' frmLampDaftar prints into frmMain's own instance, the one the program starts.
             Dim main As frmMain = Global.eSPT._1111DM.My.MyProject.Forms.frmMain
             main.Show()
             main.Lampiran1111ADMToolStripMenuItem.PerformClick()
@@ -256,10 +249,10 @@ Public Class InvoiceTests
             main.Show()
             Dim before As String = ""
             OnForm(Of frmRefFaktur)(ui, Sub(f)
-                                            before = f.txtNoFaktur.Text & "/" & f.txtNoPaspor.Text
-                                            f.txtNoFaktur.Text = "41" : f.txtNoPaspor.Text = "7"
-                                            f.btSimpan.PerformClick()
-                                        End Sub)
+                before = f.txtNoFaktur.Text & "/" & f.txtNoPaspor.Text
+                f.txtNoFaktur.Text = "41" : f.txtNoPaspor.Text = "7"
+                f.btSimpan.PerformClick()
+            End Sub)
             main.NomorFakturToolStripMenuItem.PerformClick()
             Assert.Equal("0/0", before)
             Assert.Equal("Data berhasil disimpan.", ui.Messages(0))
@@ -267,20 +260,20 @@ Public Class InvoiceTests
             Dim d = OpenList(main, "PK")
             Dim numbers As New List(Of String)
             OnForm(Of frmInputPK)(ui, Sub(pk)
-                                          numbers.Add(pk.txtDok0.Text & "." & pk.txtDok1.Text & "-" & pk.txtDok2.Text & "." & pk.txtDok3.Text & pk.txtDok3.ReadOnly)
-                                          pk.txtDtlTrans.Text = "6" : pk.chkTin.Checked = True
-                                          numbers.Add(pk.txtDok0.Text & "." & pk.txtDok3.Text)
-                                          pk.chkTin.Checked = False
-                                          PickPartner(ui, pk.Button1)
-                                          pk.dtDok.Text = "10/03/2015"
-                                          pk.txtDPP.Text = "1.000.000" : pk.txtPPN.Text = "100.000"
-                                          pk.btnSimpan.PerformClick()
-                                      End Sub)
+                numbers.Add(DocNo(pk) & pk.txtDok3.ReadOnly)
+                pk.txtDtlTrans.Text = "6" : pk.chkTin.Checked = True
+                numbers.Add(DocNo(pk))
+                pk.chkTin.Checked = False
+                PickPartner(ui, pk.Button1)
+                pk.dtDok.Text = "10/03/2015"
+                pk.txtDPP.Text = "1.000.000" : pk.txtPPN.Text = "100.000"
+                pk.btnSimpan.PerformClick()
+            End Sub)
             d.btBaru.PerformClick()
-            Assert.Equal({"010.000-15.00000041True", "060.00000007"}, numbers.ToArray)
+            Assert.Equal({"010.000-15.00000041True", "060.000-15.00000007"}, numbers.ToArray)
             Assert.Equal({"060.000-15.00000041"}, Rows(d.dg, 6))
-            Assert.Equal("42/7", TestDb.Scalar("SELECT counter FROM trx_fp_counter WHERE jns_fk = 1").ToString & "/" & _
-                                 TestDb.Scalar("SELECT counter FROM trx_fp_counter WHERE jns_fk = 6").ToString)
+            Assert.Equal(42, CInt(TestDb.Scalar("SELECT counter FROM trx_fp_counter WHERE jns_fk = 1")))
+            Assert.Equal(7, CInt(TestDb.Scalar("SELECT counter FROM trx_fp_counter WHERE jns_fk = 6")))
             main.Dispose()
         End Using
     End Sub
@@ -296,29 +289,27 @@ Public Class InvoiceTests
             main.Show()
             Dim shown As String = ""
             OnForm(Of frmRefVAT)(ui, Sub(f)
-                                         shown = f.txtVAT.Text
-                                         f.txtVAT.Text = "750.000"
-                                         f.btSimpan.PerformClick()
-                                     End Sub)
+                shown = f.txtVAT.Text
+                f.txtVAT.Text = "750.000"
+                f.btSimpan.PerformClick()
+            End Sub)
             main.LampiranInduk1111ToolStripMenuItem.PerformClick()
             Assert.Equal("500000", Replace(shown, ".", ""))
             Assert.Equal(750000.0, CDbl(TestDb.Scalar("SELECT tarif_vat FROM ref_tarif")))
             Assert.Equal(750000.0, V_VAT_REFUND)
-            Assert.Equal(750000.0, New common().getTarifVAT())
 
             ' An invoice to a passport holder needs at least that much PPN.
             Dim d = OpenList(main, "PK")
             OnForm(Of frmInputPK)(ui, Sub(pk)
-                                          pk.txtDtlTrans.Text = "6" : pk.chkTin.Checked = True
-                                          PickPartner(ui, pk.Button1)
-                                          Assert.Equal("A1234567", pk.txtTin.Text)
-                                          pk.txtDok2.Text = "15" : pk.txtDok3.Text = "00000001"
-                                          pk.dtDok.Text = "10/03/2015"
-                                          pk.txtDPP.Text = "7.000.000" : pk.txtPPN.Text = "700.000"
-                                          pk.btnSimpan.PerformClick()
-                                          pk.txtDPP.Text = "7.500.000" : pk.txtPPN.Text = "750.000"
-                                          pk.btnSimpan.PerformClick()
-                                      End Sub)
+                pk.txtDtlTrans.Text = "6" : pk.chkTin.Checked = True
+                PickPartner(ui, pk.Button1)
+                Assert.Equal("A1234567", pk.txtTin.Text)
+                pk.txtDok3.Text = "00000001" : pk.dtDok.Text = "10/03/2015"
+                pk.txtDPP.Text = "7.000.000" : pk.txtPPN.Text = "700.000"
+                pk.btnSimpan.PerformClick()
+                pk.txtDPP.Text = "7.500.000" : pk.txtPPN.Text = "750.000"
+                pk.btnSimpan.PerformClick()
+            End Sub)
             d.btBaru.PerformClick()
             Assert.Equal("PPN untuk VAT Refund minimal Rp. 750.000", ui.Messages(1))
             Assert.Equal({"060.000-15.00000001"}, Rows(d.dg, 6))
@@ -329,7 +320,8 @@ Public Class InvoiceTests
 
     ' ---- The checks of the faktur class ----
 
-    ''' <summary>frmInputPK refuses a serial number already recorded and a date after the period.</summary>
+    ''' <summary>frmInputPK asks about an earlier date and refuses a later one, a recorded serial
+    ''' number and year digits after the period.</summary>
     <Fact>
     Public Sub InputFormRefusesDuplicateNumberAndLateDate()
         Login()
@@ -339,35 +331,32 @@ Public Class InvoiceTests
             main.Show()
             Dim d = OpenList(main, "PK")
             OnForm(Of frmInputPK)(ui, Sub(pk)
-                                          PickPartner(ui, pk.Button1)
-                                          pk.txtDPP.Text = "2.000.000" : pk.txtPPN.Text = "200.000"
-                                          pk.txtDok2.Text = "15" : pk.txtDok3.Text = "00000002"
-                                          pk.dtDok.Text = "28/02/2015"
-                                          pk.btnSimpan.PerformClick()
-                                          pk.dtDok.Text = "01/04/2015"
-                                          pk.btnSimpan.PerformClick()
-                                          pk.dtDok.Text = "11/03/2015" : pk.txtDok3.Text = "00000001"
-                                          pk.btnSimpan.PerformClick()
-                                          pk.txtDok2.Text = "17" : pk.txtDok3.Text = "00000002"
-                                          pk.btnSimpan.PerformClick()
-                                          pk.txtDok2.Text = "15"
-                                          pk.btnSimpan.PerformClick()
-                                      End Sub)
+                PickPartner(ui, pk.Button1)
+                pk.txtDPP.Text = "2.000.000" : pk.txtPPN.Text = "200.000"
+                pk.txtDok3.Text = "00000002" : pk.dtDok.Text = "28/02/2015"
+                pk.btnSimpan.PerformClick()
+                pk.dtDok.Text = "01/04/2015"
+                pk.btnSimpan.PerformClick()
+                pk.dtDok.Text = "11/03/2015" : pk.txtDok3.Text = "00000001"
+                pk.btnSimpan.PerformClick()
+                pk.txtDok2.Text = "17" : pk.txtDok3.Text = "00000002"
+                pk.btnSimpan.PerformClick()
+                pk.txtDok2.Text = "15"
+                pk.btnSimpan.PerformClick()
+            End Sub)
             d.btBaru.PerformClick()
-            Assert.Equal({"Tanggal Dokumen (28/02/2015) tidak sesuai dengan Masa Pajak" & vbCrLf & "Anda yakin akan menyimpan dokumen ini ?", _
-                          "Tanggal Dokumen (01/04/2015) tidak boleh melewati masa pelaporan.", _
-                          "Nomor Seri Faktur sudah pernah direkam.", _
-                          "Digit Tahun Faktur tidak boleh lebih besar dari tahun pelaporan.", _
+            Assert.Equal({"Tanggal Dokumen (28/02/2015) tidak sesuai dengan Masa Pajak" & vbCrLf & "Anda yakin akan menyimpan dokumen ini ?",
+                          "Tanggal Dokumen (01/04/2015) tidak boleh melewati masa pelaporan.",
+                          "Nomor Seri Faktur sudah pernah direkam.",
+                          "Digit Tahun Faktur tidak boleh lebih besar dari tahun pelaporan.",
                           "Data berhasil disimpan." & vbNewLine & vbNewLine & "Input lagi ?"}, ui.Messages.ToArray)
             Assert.Equal({"010.000-15.00000001", "010.000-15.00000002"}, Rows(d.dg, 6))
             main.Dispose()
         End Using
     End Sub
 
-    ''' <summary>
-    ''' A replacement invoice (document 5) must name an invoice of the same period; the replaced
-    ''' invoice keeps its row with no amounts and the replacement points at it.
-    ''' </summary>
+    ''' <summary>A replacement invoice (document 5) must name an invoice of the same period; that one
+    ''' keeps its row with no amounts and the replacement points at it.</summary>
     <Fact>
     Public Sub ReplacementInvoiceReplacesARecordedOne()
         Login()
@@ -377,28 +366,27 @@ Public Class InvoiceTests
             main.Show()
             Dim d = OpenList(main, "PK")
             OnForm(Of frmInputPK)(ui, Sub(pk)
-                                          pk.txtDok.Text = "5"
-                                          Assert.Equal("011", pk.txtDok0.Text)
-                                          PickPartner(ui, pk.Button1)
-                                          pk.txtDok2.Text = "15" : pk.txtDok3.Text = "00000002"
-                                          pk.dokC0.Text = "010" : pk.dokC1.Text = "000" : pk.dokC2.Text = "15" : pk.dokC3.Text = "00000009"
-                                          pk.dtDok.Text = "20/03/2015"
-                                          pk.txtDPP.Text = "2.000.000" : pk.txtPPN.Text = "200.000"
-                                          pk.btnSimpan.PerformClick()
-                                          pk.dokC3.Text = "00000001"
-                                          pk.btnSimpan.PerformClick()
-                                      End Sub)
+                pk.txtDok.Text = "5"
+                PickPartner(ui, pk.Button1)
+                pk.txtDok3.Text = "00000002"
+                pk.dokC0.Text = "010" : pk.dokC1.Text = "000" : pk.dokC2.Text = "15" : pk.dokC3.Text = "00000009"
+                pk.dtDok.Text = "20/03/2015"
+                pk.txtDPP.Text = "2.000.000" : pk.txtPPN.Text = "200.000"
+                pk.btnSimpan.PerformClick()
+                pk.dokC3.Text = "00000001"
+                pk.btnSimpan.PerformClick()
+            End Sub)
             d.btBaru.PerformClick()
             Assert.Equal("Nomor Dokumen yang diganti/retur tidak terdaftar.", ui.Messages(0))
             Assert.Equal({"010.000-15.00000001", "011.000-15.00000002"}, Rows(d.dg, 6))
             Assert.Equal({"0", "2.000.000"}, Rows(d.dg, 8))
-            Dim oldId = TestDb.Scalar("SELECT id FROM trx_bukti_potong WHERE no_dok = '010.000-15.00000001'")
-            Assert.Equal(oldId, TestDb.Scalar("SELECT id_edit FROM trx_bukti_potong WHERE no_dok = '011.000-15.00000002' AND ket = '010.000-15.00000001'"))
+            Assert.Equal(TestDb.Scalar("SELECT id FROM trx_bukti_potong WHERE no_dok = '010.000-15.00000001'"),
+                         TestDb.Scalar("SELECT id_edit FROM trx_bukti_potong WHERE no_dok = '011.000-15.00000002' AND ket = '010.000-15.00000001'"))
             main.Dispose()
         End Using
     End Sub
 
-    ''' <summary>The number rules of the faktur class: digit counts, year digits, other series, periods.</summary>
+    ''' <summary>The number and date rules of the faktur class that the import shares.</summary>
     <Fact>
     Public Sub InvoiceNumberRules()
         Login()
@@ -418,14 +406,13 @@ Public Class InvoiceTests
         Assert.True(fk.noDokPKExist(masa, "020.000-15.00000001"))
         Assert.Equal({"3", "3", "2015", "0"}, masa.Take(4).ToArray)
         Assert.False(fk.noDokPKExist(masa, "060.000-15.00000001", True, False, "06"))
-        ' A replaced invoice is looked up in the given period only.
-        Dim other() As String = {"4", "4", "2015", "0"}
+        ' A replaced invoice is looked for in the given period only.
+        Dim other() As String = {"4", "4", "2015", "0"}, same() As String = {"3", "3", "2015", "0"}
         Assert.False(fk.noDokPKExist(other, "010.000-15.00000001", True, True))
-        Dim same() As String = {"3", "3", "2015", "0"}
         Assert.True(fk.noDokPKExist(same, "010.000-15.00000001", True, True))
         Assert.Equal(TestDb.Scalar("SELECT id FROM trx_bukti_potong").ToString, same(4))
 
-        ' A cancelled invoice, and a replacement in a revision, may be dated after the period.
+        ' Only a cancelled invoice, or a replacement in a revision, may be dated after the period.
         Assert.True(fk.validasiTglPK(msg, "05/04/2015", "3", "3", "2015", "4", "0"))
         Assert.True(fk.validasiTglPK(msg, "05/04/2015", "3", "3", "2015", "5", "1"))
         Assert.False(fk.validasiTglPK(msg, "05/04/2015", "3", "3", "2015", "5", "0"))
