@@ -141,10 +141,10 @@ Public Class DatabaseTests
         ' updateFakturNo runs UPDATE trx_fp_counter tx SET tx.counter = tx.counter + 1 ...
         Assert.True(fk.updateFakturNo("1"))
         Assert.True(fk.updateFakturNo("1"))
-        Assert.Equal("2", fk.getFakturNo("1"))
+        Assert.Equal("3", fk.getFakturNo("1"))
         Assert.True(fk.updateFakturNo("6", False, "41"))
         Assert.Equal("41", fk.getFakturNo("6"))
-        Assert.Equal("2", fk.getFakturNo("1"))
+        Assert.Equal("3", fk.getFakturNo("1"))
     End Sub
 
     <Fact>

@@ -30,6 +30,8 @@ Public Class StartTests
                 Assert.StartsWith("Format tanggal pada sistem tidak sesuai.", ui.Messages(0))
             End Using
         Finally
+            ' Takes the quit message that Application.Exit left, so the next dialog stays open.
+            Application.DoEvents()
             Thread.CurrentThread.CurrentCulture = saved
         End Try
     End Sub

@@ -242,7 +242,7 @@ CREATE TABLE trx_ssp (
     tglsetor DATETIME
 );
 
--- Last automatic serial number of the tax invoices. jns_fk 1: buyer with NPWP, 6: with passport.
+-- Next automatic serial number of the tax invoices (frmInputPK issues it, then adds 1). jns_fk 1: buyer with NPWP, 6: with passport.
 CREATE TABLE trx_fp_counter (
     jns_fk INTEGER PRIMARY KEY,
     counter INTEGER DEFAULT 0
@@ -342,5 +342,5 @@ INSERT INTO ref_persen_puku (id_prsn, prsn_barang, prsn_jasa) VALUES
     (2, 80, 0);
 
 INSERT INTO trx_fp_counter (jns_fk, counter) VALUES
-    (1, 0),
-    (6, 0);
+    (1, 1),
+    (6, 1);
