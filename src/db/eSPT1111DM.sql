@@ -248,6 +248,13 @@ CREATE TABLE trx_fp_counter (
     counter INTEGER DEFAULT 0
 );
 
+-- Tariffs, one row (common.getTarifPPN / getTarifVAT): the PPN tariff in percent and the lowest
+-- PPN of a VAT refund invoice in Rupiah, which Tools > Referensi > Batasan VAT Refund sets.
+CREATE TABLE ref_tarif (
+    tarif_ppn INTEGER,
+    tarif_vat DOUBLE
+);
+
 -- Reference rows.
 
 INSERT INTO ref_user (uname, upwd, uaktif, nm_user, nip_user, kdgroup) VALUES ('ADMINISTRATOR', 'admin', 1, 'Administrator', '', 1);
@@ -344,3 +351,5 @@ INSERT INTO ref_persen_puku (id_prsn, prsn_barang, prsn_jasa) VALUES
 INSERT INTO trx_fp_counter (jns_fk, counter) VALUES
     (1, 0),
     (6, 0);
+
+INSERT INTO ref_tarif (tarif_ppn, tarif_vat) VALUES (10, 500000);
