@@ -112,7 +112,7 @@ Public Class ssp
                     sqL &= "iihtgl='01/01/1990', iihntpn='', "
                 End If
                 If booSSPPPH = False Then
-                    sqL &= "iiictgl='01/01/1990', iiicntpn='', "
+                    sqL &= "iiictgl='01/01/1990', iiicntpn='', iiijmla=0, iiijmlb=0, "
                 Else
                     jmlStth = (jmlPPN * 100) / V_TARIF_PPN
 
@@ -127,7 +127,7 @@ Public Class ssp
             Else
                 daGetData.Close()
                 sqL &= "iihtgl='01/01/1990', iihntpn='', "
-                sqL &= "iiictgl='01/01/1990', iiicntpn='', "
+                sqL &= "iiictgl='01/01/1990', iiicntpn='', iiijmla=0, iiijmlb=0, "
                 sqL &= "ivftgl='01/01/1990', ivfntpn='' "
             End If
             sqL &= "WHERE id_spt = " & idSPT

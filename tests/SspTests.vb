@@ -1,0 +1,69 @@
+''' <summary>
+''' Issue 7: the payment slips (trx_ssp) of the open SPT, and the induk that ssp keeps in step.
+''' </summary>
+Public Class SspTests
+
+    ' A new database with an open SPT (header, induk and attachment rows) as frmSettingSPT leaves it.
+    Private Shared Function OpenSpt() As String
+        TestDb.Make()
+        TestDb.Exec("INSERT INTO trx_header_spt (masa_bln1, masa_bln2, masa_thn, th_bk1, th_bk2, rev) VALUES (3, 3, 2012, 1, 12, 0)")
+        Dim id As String = TestDb.Scalar("SELECT MAX(id) FROM trx_header_spt").ToString
+        TestDb.Exec("INSERT INTO trx_induk_dm (id_spt, iihtgl, iiictgl, ivftgl) VALUES (" & id & ", '01/01/1990', '01/01/1990', '01/01/1990')")
+        TestDb.Exec("INSERT INTO trx_induk_lamp (id_spt) VALUES (" & id & ")")
+        V_ID_SPT_OPEN = id
+        V_TARIF_PPN = 10
+        Return id
+    End Function
+
+    Private Shared Function Induk(ByVal col As String) As Object
+        Return TestDb.Scalar("SELECT " & col & " FROM trx_induk_dm WHERE id_spt = " & V_ID_SPT_OPEN)
+    End Function
+
+    Private Shared Sub Fill(ByVal f As frmInputSSP, ByVal map As String, ByVal jns As String, ByVal ntpn As String, ByVal jml As String, ByVal tgl As Date)
+        f.txtKdMAP.Text = map : f.txtKdJnsByr.Text = jns : f.txtNTPN.Text = ntpn : f.txtJumBayar.Text = jml : f.dtTglSetor.Value = tgl
+    End Sub
+
+    <Fact>
+    Public Sub SlipEnteredFromTheMenuThenChangedAndDeletedInTheList()
+        OpenSpt()
+        Using ui As New UI(DialogResult.OK, DialogResult.OK, DialogResult.Yes, DialogResult.OK)
+            ' SPT > Surat Setoran Pajak > SSP Atas Kegiatan Membangun Sendiri
+            Dim d As New frmInputSSP
+            d.Show("3", False, "-1")
+            Fill(d, "411211", "100", "ABCD1234EFGH5678", "1.000.000", New Date(2012, 3, 25))
+            d.btSimpan.PerformClick()
+            Assert.Equal({"Data berhasil disimpan."}, ui.Messages)
+            Assert.Equal(1000000.0, CDbl(Induk("iiijmlb")))
+            Assert.Equal(10000000.0, CDbl(Induk("iiijmla")))
+            Assert.Equal("ABCD1234EFGH5678", Induk("iiicntpn"))
+            Assert.Equal(New Date(2012, 3, 25), CDate(Induk("iiictgl")))
+            Assert.Equal("", d.txtNTPN.Text)
+            d.Close()
+
+            ' SPT > Surat Setoran Pajak > Daftar SSP: change the slip, then delete it
+            Dim l As New frmDaftarSSP
+            l.Show()
+            Assert.Equal(1, l.dg.Rows.Count)
+            Assert.Equal("1.000.000", l.dg.Rows(0).Cells(5).Value)
+            Assert.Equal("25/03/2012", l.dg.Rows(0).Cells(6).Value)
+            ui.OnDialog(Sub(f)
+                            Dim e As frmInputSSP = f
+                            Assert.Equal("ABCD1234EFGH5678", e.txtNTPN.Text)
+                            e.txtJumBayar.Text = "2500000"
+                            e.BeginInvoke(New Action(Sub() e.btSimpan.PerformClick()))
+                        End Sub)
+            l.btUbah.PerformClick()
+            Assert.Equal("2.500.000", l.dg.Rows(0).Cells(5).Value)
+            Assert.Equal(2500000.0, CDbl(Induk("iiijmlb")))
+            Assert.Equal(25000000.0, CDbl(Induk("iiijmla")))
+
+            l.btHapus.PerformClick()
+            Assert.Equal({"Data berhasil disimpan.", "Data berhasil disimpan.", "Anda yakin ?", "Data berhasil dihapus."}, ui.Messages)
+            Assert.Equal(0, l.dg.Rows.Count)
+            Assert.Equal(0.0, CDbl(Induk("iiijmlb")))
+            Assert.Equal(0.0, CDbl(Induk("iiijmla")))
+            Assert.Equal("", Induk("iiicntpn"))
+            l.Close()
+        End Using
+    End Sub
+End Class
