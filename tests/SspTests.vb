@@ -66,4 +66,73 @@ Public Class SspTests
             l.Close()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EmptyOrWrongFieldIsToldAndNotSaved()
+        OpenSpt()
+        Using ui As New UI
+            Dim d As New frmInputSSP
+            d.Show("1", False, "-1")
+            Dim wrong() As Action = {Sub() d.txtKdMAP.Text = "",
+                                     Sub() d.txtKdMAP.Text = "41121",
+                                     Sub() d.txtKdJnsByr.Text = "1",
+                                     Sub() d.txtNTPN.Text = "ABCD1234EFGH567",
+                                     Sub() d.txtNTPN.Text = "ABCD1234EFGH56-8",
+                                     Sub() d.txtJumBayar.Text = "0",
+                                     Sub() d.txtJumBayar.Text = "1,5"}
+            For Each w In wrong
+                Fill(d, "411211", "100", "ABCD1234EFGH5678", "1000", New Date(2012, 3, 25))
+                w()
+                d.btSimpan.PerformClick()
+            Next
+            Assert.Equal({"Kode Akun Pajak harus 6 digit angka.", "Kode Akun Pajak harus 6 digit angka.",
+                          "Kode Jenis Setoran harus 3 digit angka.", "NTPN harus 16 karakter huruf / angka.",
+                          "NTPN harus 16 karakter huruf / angka.", "Jumlah Pembayaran harus angka lebih dari 0.",
+                          "Jumlah Pembayaran harus angka lebih dari 0."}, ui.Messages)
+            Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM trx_ssp")))
+            d.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IndukTakesTheLatestSlipOfEachKindAndCountsThem()
+        Dim id As String = OpenSpt()
+        Dim c As New ssp, errMsg As String = ""
+        For Each v In {"1, '411211', '100', 'NTPN1OLD00000000', 100, '01/03/2012'", "1, '411211', '100', 'NTPN1NEW00000000', 200, '20/03/2012'",
+                       "2, '411221', '100', 'NTPN2ABC00000000', 300, '05/03/2012'",
+                       "3, '411211', '200', 'NTPN3ABC00000000', 400, '07/03/2012'", "3, '411211', '200', 'NTPN3NEW00000000', 500, '09/03/2012'"}
+            Assert.True(c.inputSSP(errMsg, False, id & ", " & v, "id_spt=" & id), errMsg)
+        Next
+        Assert.Equal("NTPN1NEW00000000", Induk("iihntpn"))
+        Assert.Equal(New Date(2012, 3, 20), CDate(Induk("iihtgl")))
+        Assert.Equal("NTPN2ABC00000000", Induk("ivfntpn"))
+        Assert.Equal("NTPN3NEW00000000", Induk("iiicntpn"))
+        Assert.Equal(900.0, CDbl(Induk("iiijmlb")))
+        Assert.Equal(9000.0, CDbl(Induk("iiijmla")))
+        Assert.Equal("1,4", TestDb.Scalar("SELECT opsi3 FROM trx_induk_lamp"))
+        Assert.Equal("1,1", TestDb.Scalar("SELECT opsi4 FROM trx_induk_lamp"))
+
+        ' No slip left: every kind back to "no date", nothing counted.
+        TestDb.Exec("DELETE FROM trx_ssp")
+        Assert.True(c.updateSSPInduk(errMsg, id), errMsg)
+        Assert.Equal(New Date(1990, 1, 1), CDate(Induk("iihtgl")))
+        Assert.Equal("", Induk("ivfntpn"))
+        Assert.Equal(0.0, CDbl(Induk("iiijmlb")))
+        Assert.Equal("0,0", TestDb.Scalar("SELECT opsi3 FROM trx_induk_lamp"))
+    End Sub
+
+    <Fact>
+    Public Sub SlipIsTakenBackWhenTheIndukCannotBeUpdated()
+        OpenSpt()
+        TestDb.Exec("DROP TABLE trx_induk_lamp")
+        Using ui As New UI
+            Dim d As New frmInputSSP
+            d.Show("2", False, "-1")
+            Fill(d, "411221", "100", "ABCD1234EFGH5678", "1000", New Date(2012, 3, 25))
+            d.btSimpan.PerformClick()
+            Assert.StartsWith("Save failed (save_ssp).", ui.Messages.Single)
+            Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM trx_ssp")))
+            d.Close()
+        End Using
+    End Sub
 End Class
