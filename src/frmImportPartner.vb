@@ -183,13 +183,14 @@ Public Class frmImportPartner
                 strNama = Mid(row.Cells(2).Value, 1, 50)
                 strNPWP = IIf(row.Cells(6).Value = "1", row.Cells(1).Value, Replace(Replace(row.Cells(1).Value, ".", ""), "-", "").Trim)
 
-                ' The lookup result is passed on to the insert as its existing-partner flag.
+                ' The lookup result is passed on to the insert as its existing-partner flag, and an
+                ' existing partner is updated under its own number.
                 res = oCSVImportPartner.cekPartnerAda(strNPWP, row.Cells(6).Value)
 
 
                 If Not oCSVImportPartner.insertLawanTransaksi(strNPWP, strNama, _
                                                               row.Cells(3).Value, row.Cells(5).Value, row.Cells(4).Value, _
-                                                              row.Cells(6).Value, res, "KOSONG", False) Then
+                                                              row.Cells(6).Value, res, strNPWP, False) Then
                     totErr = totErr + 1
 
                     content(0) = totErr.ToString
