@@ -52,9 +52,18 @@ Public Class PartnerTests
                                                     f.btSimpan.PerformClick()
                                                 End Sub)
             l.btUbah.PerformClick()
-            Assert.Equal({"Data berhasil disimpan.", "Data berhasil disimpan."}, ui.Messages)
             Assert.Equal("Jl. Thamrin 2", l.dg.Rows(0).Cells(3).Value)
             Assert.Equal("12190", Partner("kode_pos_partner", "A1234567"))
+
+            OnForm(Of frmInputPartnerDetail)(ui, Sub(f)
+                                                    f.txtNPWP1.Text = "01.234.567.4" : f.txtNPWP2.Text = "901.000" : f.txtNMWP.Text = "PT Satu"
+                                                    f.btSimpan.PerformClick()
+                                                End Sub)
+            l.btTambahNPWP.PerformClick()
+            Assert.Equal({"Data berhasil disimpan.", "Data berhasil disimpan.", "Data berhasil disimpan."}, ui.Messages)
+            Assert.Equal(2, l.dg.Rows.Count)
+            Assert.Equal("01.234.567.4-901.000", l.dg.Rows(1).Cells(1).Value)
+            Assert.Equal(0L, CLng(Partner("npwp_or_tin", "012345674901000")))
             l.Close()
         End Using
     End Sub
@@ -65,11 +74,12 @@ Public Class PartnerTests
         Dim csv As String = Path.Combine(Path.GetTempPath(), "partner-" & Guid.NewGuid.ToString("N") & ".csv")
         File.WriteAllLines(csv, {"NPWP;NAMA;ALAMAT;TELEPON;KODE POS;JENIS",
                                  "A1234567;John Smith;Jl. Sudirman 1;021555;12190;1",
+                                 "012345674901000;PT Dua;Jl. B 2;021888;10110;0",
                                  "12345;Salah;;;;0"})
         Dim mdb As String = Path.Combine(Path.GetTempPath(), "db1107-" & Guid.NewGuid.ToString("N") & ".mdb")
         TestDb.Exec("ATTACH DATABASE '" & mdb & "' AS db1107; " &
                     "CREATE TABLE db1107.partner_info (npwp_partner TEXT, nama_wp_partner TEXT, alamat_partner TEXT, telepon_partner TEXT, kode_pos_partner TEXT); " &
-                    "INSERT INTO db1107.partner_info (npwp_partner, nama_wp_partner, alamat_partner, telepon_partner, kode_pos_partner) VALUES ('012345678901000', 'PT Satu', NULL, '021777', '10110'); " &
+                    "INSERT INTO db1107.partner_info (npwp_partner, nama_wp_partner, alamat_partner, telepon_partner, kode_pos_partner) VALUES ('012345674901000', 'PT Satu', NULL, '021777', '10110'); " &
                     "DETACH DATABASE db1107")
         Using ui As New UI
             ' Tools > Import Data > Lawan Transaksi
@@ -77,20 +87,21 @@ Public Class PartnerTests
             f.Show()
             PickFile(ui, csv)
             f.btBrowse.PerformClick()
-            Assert.Equal(1, f.dgLoad.Rows.Count)
+            Assert.Equal(2, f.dgLoad.Rows.Count)
             Assert.Equal("Format NPWP salah : 12345", f.dgErr.Rows(0).Cells(2).Value)
             f.btImport.PerformClick()
             Assert.Equal("021555", Partner("telepon_partner", "A1234567"))
             Assert.Equal(1L, CLng(Partner("npwp_or_tin", "A1234567")))
+            Assert.Equal("PT Dua", Partner("nama_wp_partner", "012345674901000"))
 
             f.ComboBox1.SelectedIndex = 1
             PickFile(ui, mdb)
             f.btBrowse.PerformClick()
-            Assert.Equal("01.234.567.8-901.000", f.dgLoad.Rows(0).Cells(1).Value)
+            Assert.Equal("01.234.567.4-901.000", f.dgLoad.Rows(0).Cells(1).Value)
             f.btImport.PerformClick()
-            Assert.Equal("PT Satu", Partner("nama_wp_partner", "012345678901000"))
-            Assert.Equal("", Partner("alamat_partner", "012345678901000"))
-            Assert.Equal({"Jumlah Data : 2 baris", "Hasil Import CSV Lawan Transaksi : " & vbCrLf & "Jumlah Data = 1 baris" & vbCrLf & "Berhasil Load = 1 baris" & vbCrLf & "Gagal Load = 0 baris",
+            Assert.Equal("PT Satu", Partner("nama_wp_partner", "012345674901000"))
+            Assert.Equal("", Partner("alamat_partner", "012345674901000"))
+            Assert.Equal({"Jumlah Data : 3 baris", "Hasil Import CSV Lawan Transaksi : " & vbCrLf & "Jumlah Data = 2 baris" & vbCrLf & "Berhasil Load = 2 baris" & vbCrLf & "Gagal Load = 0 baris",
                           "Jumlah Data : 1 record", "Hasil Import CSV Lawan Transaksi : " & vbCrLf & "Jumlah Data = 1 baris" & vbCrLf & "Berhasil Load = 1 baris" & vbCrLf & "Gagal Load = 0 baris"}, ui.Messages)
             f.Close()
         End Using
