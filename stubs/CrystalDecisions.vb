@@ -86,3 +86,6 @@ End Namespace
 
 Namespace Global.CrystalDecisions.Shared
 End Namespace
+
+Namespace Global.CrystalDecisions.ReportSource
+End Namespace
