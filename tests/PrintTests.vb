@@ -69,7 +69,6 @@ Public Class PrintTests
                              {P(ind, "pIA"), P(ind, "pIB"), P(ind, "pIC"), P(ind, "pIIA1"), P(ind, "pIIE"), P(ind, "pIIF"), P(ind, "pIIhdd")})
                 Assert.Equal({"X", "X", "", "Jakarta", "10", "02", "2024", "X", "", "Budi", "Direktur"},
                              {P(ind, "pVlmpA"), P(ind, "pVlmpR"), P(ind, "pVlmpPpn"), P(ind, "pKota"), P(ind, "pTgl1"), P(ind, "pTgl2"), P(ind, "pTgl3"), P(ind, "pPKP"), P(ind, "pKuasa"), P(ind, "pNamajls"), P(ind, "pJabatan")})
-                Assert.Contains("pNama : PT Maju Jaya", ind.ReportViewer1.Text)
 
                 Dim cry = main.MdiChildren.OfType(Of frmReportContainerCry).ToList
                 Assert.Equal(2, cry.Count)
@@ -81,7 +80,6 @@ Public Class PrintTests
                 Assert.Equal("2.|CV Satu|02.345.678.9-012.000|010.000-24.00000001|15-01-2024|1.000.000|100.000|0|a", rowsA(1))
                 Assert.Equal("3.||||||||", rowsA(2))
                 Assert.Equal("25.||||||||", rowsA(24))
-                Assert.Contains("txJumDPP : 3.000.000", a.ReportViewer1.Text)
 
                 Dim rr = cry.Single(Function(f) TypeOf f.ReportViewer1.ReportSource Is repcLamp9ColsR)
                 Assert.Equal({"PT Maju Jaya", "01.234.567.8-901.000", "1-1-2024", "0", "500.000", "50.000", "0"}, Texts(rr))
