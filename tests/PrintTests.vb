@@ -9,7 +9,7 @@ Public Class PrintTests
         TestDb.Exec("INSERT INTO ref_profile (npwp, nama_wp_profile, alamat, telepon, no_hp, klu, nmpemimpin, jabpemimpin, nmpjspt, jabpjspt, flagppnbm, flagpuku, flagfaktur, th1, th2) " &
                     "VALUES ('012345678901000', 'PT Maju Jaya', 'Jl. Merdeka 1', '021555', '0812', '46100', 'Budi', 'Direktur', 'Ani', 'Kuasa', 0, 0, 0, 1, 12)")
         Dim errMsg As String = ""
-        F_LOGIN("admin", "admin", "", errMsg)
+        F_LOGIN("ADMINISTRATOR", "admin", "", errMsg)
         TestDb.Exec("INSERT INTO trx_header_spt (id, masa_bln1, masa_bln2, masa_thn, th_bk1, th_bk2, rev) VALUES (1, 1, 1, 2024, 1, 12, 0), (2, 2, 2, 2023, 1, 12, 0)")
         TestDb.Exec("INSERT INTO trx_induk_dm (id_spt, iadpp, icjml, iia1, iibppn, iic1prsn, iic1, iie, iihtgl, iiictgl, ivftgl, tempatspt, tglspt, optkuasa, kblb) " &
                     "VALUES (1, 3000000, 3000000, 300000, 0, 0, 0, 300000, '1990-01-01 00:00:00', '1990-01-01 00:00:00', '1990-01-01 00:00:00', 'Jakarta', '2024-02-10 00:00:00', 0, 0)")
