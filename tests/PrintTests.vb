@@ -93,7 +93,7 @@ Public Class PrintTests
         End Using
     End Sub
 
-    ' A revision signed by a proxy, with the section II boxes (KBLB 2), as frmInduk's Cetak prints it.
+    ' A revision signed by a proxy, with the section II boxes (KBLB 2), printed from the induk's Cetak.
     <Fact>
     Public Sub InducOfARevisionSignedByProxyFillsItsBoxes()
         MakeSPT()
@@ -101,10 +101,18 @@ Public Class PrintTests
         TestDb.Exec("INSERT INTO trx_induk_dm (id_spt, iadpp, iic1prsn, iid2tgl, iif, iig, iihtgl, kblb, iiopti11, iiopti12, iiopti21, IIiMSPJK, iiopti22, iiopti17c, iiopti17cab, iiopti17d, iiictgl, ivjmld, ivftgl, tglspt, optkuasa) " &
                     "VALUES (3, 0, 70, '02-2024', '100000', '', '2024-03-05 00:00:00', 2, 1, 2, 2, '03-2024', 1, 1, 1, 0, '1990-01-01 00:00:00', 5000, '1990-01-01 00:00:00', '1990-01-01 00:00:00', 1)")
         TestDb.Exec("INSERT INTO trx_induk_lamp (id_spt, opsi3, opsi6) VALUES (3, '1,2', '1,4')")
+        V_ID_SPT_OPEN = "3"
         Using ui As New UI
-            Dim f As New frmReportContainer
-            f.Show("induk", "3")
+            Dim main As frmMain = Global.eSPT._1111DM.My.MyProject.Forms.frmMain
             Try
+                main.Show()
+                main.SPTToolStripMenuItem.Enabled = True
+                main.IndukSPT1111DMToolStripMenuItem.Enabled = True
+                main.IndukSPT1111DMToolStripMenuItem.PerformClick()
+                Dim ind As frmInduk = main.MdiChildren.OfType(Of frmInduk).Single
+                ind.TabControl1.SelectedIndex = 4
+                ind.btCetak.PerformClick()
+                Dim f As frmReportContainer = main.MdiChildren.OfType(Of frmReportContainer).Single
                 Assert.Equal({"1", "Satu", "", "02", "2024", "100.000", "", "5.000", "05", "03", "2024"},
                              {P(f, "pRev"), P(f, "pRev1"), P(f, "pIIC1prsn"), P(f, "pIId2mm"), P(f, "pIId2yyyy"), P(f, "pIIF"), P(f, "pIIG"), P(f, "pIVD"), P(f, "pIIhdd"), P(f, "pIIhmm"), P(f, "pIIhyyyy")})
                 Assert.Equal({"X", "", "X", "", "X", "03", "2024", "X", "X", "X", "", ""},
@@ -113,7 +121,9 @@ Public Class PrintTests
                              {P(f, "pVlmpPpn"), P(f, "pVlmpPpnjml"), P(f, "pVlain"), P(f, "pVlainIsi"), P(f, "pVlainJml"), P(f, "pPKP"), P(f, "pKuasa"), P(f, "pNamajls"), P(f, "pJabatan"), P(f, "pTgl1")})
                 Assert.Empty(ui.Messages)
             Finally
-                f.Dispose()
+                For Each c In main.MdiChildren : c.Dispose() : Next
+                main.Dispose()
+                V_ID_SPT_OPEN = Nothing
             End Try
         End Using
     End Sub
