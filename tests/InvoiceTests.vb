@@ -254,7 +254,7 @@ Public Class InvoiceTests
                 f.btSimpan.PerformClick()
             End Sub)
             main.NomorFakturToolStripMenuItem.PerformClick()
-            Assert.Equal("0/0", before)
+            Assert.Equal("1/1", before)
             Assert.Equal("Data berhasil disimpan.", ui.Messages(0))
 
             Dim d = OpenList(main, "PK")
