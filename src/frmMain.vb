@@ -33,10 +33,8 @@ Public Class frmMain
     End Sub
 
     Private Sub LogoutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LogoutToolStripMenuItem.Click
-        logout()
-
         'dispose mdiparent
-        Me.IsMdiContainer = False
+        If logout() Then Me.IsMdiContainer = False
 
     End Sub
 
