@@ -101,6 +101,15 @@ Public Class LoginTests
         Assert.Equal(10, V_TARIF_PPN)
         Assert.Equal(500000.0, V_VAT_REFUND)
 
+        ' While logged in, another database is offered after the session is logged out.
+        Using ui As New UI(DialogResult.Yes)
+            QueueConnect(ui, file, "ADMINISTRATOR", "admin")
+            f.KoneksiDatabaseToolStripMenuItem.PerformClick()
+            Assert.StartsWith("Dengan memilih database lain", ui.Messages.Single)
+        End Using
+        Assert.True(V_IS_LOGIN)
+        Assert.Equal(file, V_DB_FILE)
+
         f.LogoutToolStripMenuItem.PerformClick()
         Assert.False(V_IS_LOGIN)
         Assert.Null(V_CONN)
@@ -221,11 +230,8 @@ Public Class LoginTests
         Assert.True(UI.WaitFor(Function() f.IsDisposed))
         Assert.Null(V_CONN)
         Assert.False(V_IS_LOGIN)
-        ' Mono ends the next modal loop at once after Application.Exit: let that be this one.
-        Using d As New Form, t As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
-            AddHandler t.Tick, Sub() d.Close()
-            d.ShowDialog()
-        End Using
+        ' Takes the quit message that Application.Exit left, so the next dialog stays open.
+        Application.DoEvents()
     End Sub
 
     <Fact>
