@@ -18,9 +18,12 @@ Public Class PartnerTests
                     End Sub)
     End Sub
 
-    ' Runs an action on the next modal form once it has opened.
+    ' Runs an action on the next modal form once it has opened, and closes the form if the action left it open.
     Private Shared Sub OnForm(Of T As Form)(ByVal ui As UI, ByVal act As Action(Of T))
-        ui.OnDialog(Sub(d) d.BeginInvoke(New Action(Sub() act(CType(d, T)))))
+        ui.OnDialog(Sub(d) d.BeginInvoke(New Action(Sub()
+                                                        act(CType(d, T))
+                                                        If Not d.IsDisposed AndAlso d.Visible Then d.Close()
+                                                    End Sub)))
     End Sub
 
     Private Shared Function Partner(ByVal col As String, ByVal nomor As String) As Object

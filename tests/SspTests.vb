@@ -50,7 +50,10 @@ Public Class SspTests
                             Dim e As frmInputSSP = f
                             Assert.Equal("ABCD1234EFGH5678", e.txtNTPN.Text)
                             e.txtJumBayar.Text = "2500000"
-                            e.BeginInvoke(New Action(Sub() e.btSimpan.PerformClick()))
+                            e.BeginInvoke(New Action(Sub()
+                                                         e.btSimpan.PerformClick()
+                                                         If e.Visible Then e.Close()
+                                                     End Sub))
                         End Sub)
             l.btUbah.PerformClick()
             Assert.Equal("2.500.000", l.dg.Rows(0).Cells(5).Value)
