@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class SspTests
 
-    ' A new database with an open SPT (header, induk and attachment rows) as frmSettingSPT leaves it.
+    ' A new database (PPN tariff 10 from ref_tarif at login) with an open SPT: header, induk and attachment rows.
     Private Shared Function OpenSpt() As String
         TestDb.Make()
         TestDb.Exec("INSERT INTO trx_header_spt (masa_bln1, masa_bln2, masa_thn, th_bk1, th_bk2, rev) VALUES (3, 3, 2012, 1, 12, 0)")
@@ -11,7 +11,6 @@ Public Class SspTests
         TestDb.Exec("INSERT INTO trx_induk_dm (id_spt, iihtgl, iiictgl, ivftgl) VALUES (" & id & ", '01/01/1990', '01/01/1990', '01/01/1990')")
         TestDb.Exec("INSERT INTO trx_induk_lamp (id_spt) VALUES (" & id & ")")
         V_ID_SPT_OPEN = id
-        V_TARIF_PPN = 10
         Return id
     End Function
 
