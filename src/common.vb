@@ -202,7 +202,7 @@ Public Class common
     ''' </summary>
     Public Sub openHelp(ByVal topic As String)
         Try
-            Dim file As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "help", "eSPT1111DM.htm")
+            Dim file As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "help", "eSPT1111DM.htm")
             If Not IO.File.Exists(file) Then
                 SHOW_ERROR("File bantuan tidak ditemukan : " & file)
                 Exit Sub
