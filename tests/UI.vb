@@ -15,6 +15,14 @@ Public Class UI
     Private ReadOnly actions As New Queue(Of Action(Of Form))
     Private WithEvents tmr As New System.Windows.Forms.Timer With {.Interval = 50}
 
+    ''' <summary>
+    ''' Mono's file dialog reopens the folder that it showed last, kept in ~/.mono/mwf_config; when
+    ''' an earlier run's folder is gone, it stops on an error before the test can answer it.
+    ''' </summary>
+    Shared Sub New()
+        IO.File.Delete(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "mwf_config"))
+    End Sub
+
     ''' <summary>Every message box gets the next answer, or OK when none is left.</summary>
     Public Sub New(ByVal ParamArray answer() As DialogResult)
         For Each a In answer : answers.Enqueue(a) : Next
