@@ -37,22 +37,12 @@ Public Class frmSettingSPT
             End If
 
             Dim cmd As New OleDbCommand
-            Dim dRes As OleDbDataReader
-            Dim idSPT As String
+            Dim idSPT As String = New spt().getIdSPT(cbMasa1.SelectedIndex + 1, cbMasa2.SelectedIndex + 1, txtTh.Text, txtRev.Text)
             cmd.Connection = V_CONN
-            cmd.CommandText = "SELECT id FROM trx_header_spt WHERE masa_bln1 = ? AND masa_bln2 = ? AND masa_thn = ? AND rev = ?"
-            cmd.Parameters.AddWithValue("@masa_bln1", cbMasa1.SelectedIndex + 1)
-            cmd.Parameters.AddWithValue("@masa_bln2", cbMasa2.SelectedIndex + 1)
-            cmd.Parameters.AddWithValue("@masa_thn", CInt(txtTh.Text))
-            cmd.Parameters.AddWithValue("@rev", CInt(txtRev.Text))
-            dRes = cmd.ExecuteReader
-            If Not dRes.Read() Then
-                dRes.Close()
+            If idSPT = "" Then
                 SHOW_WARNING("Data SPT tidak ditemukan.")
                 Exit Sub
             End If
-            idSPT = dRes("id").ToString
-            dRes.Close()
 
             If isSetting Then
                 V_ID_SPT_OPEN = idSPT
@@ -64,6 +54,10 @@ Public Class frmSettingSPT
 
                 ' The faktur of the period stay and are no longer posted.
                 cmd.CommandText = "UPDATE trx_bukti_potong SET fg_posting = 0 WHERE masa_bln1 = ? AND masa_bln2 = ? AND masa_thn = ? AND rev = ?"
+                cmd.Parameters.AddWithValue("@masa_bln1", cbMasa1.SelectedIndex + 1)
+                cmd.Parameters.AddWithValue("@masa_bln2", cbMasa2.SelectedIndex + 1)
+                cmd.Parameters.AddWithValue("@masa_thn", CInt(txtTh.Text))
+                cmd.Parameters.AddWithValue("@rev", CInt(txtRev.Text))
                 cmd.ExecuteNonQuery()
 
                 cmd.Parameters.Clear()

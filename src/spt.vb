@@ -265,7 +265,7 @@ Public Class spt
     ''' <summary>
     ''' The id of the SPT of the period, or "" when there is none.
     ''' </summary>
-    Private Function getIdSPT(ByVal ms1 As Integer, ByVal ms2 As Integer, ByVal th As String, ByVal rev As String) As String
+    Public Function getIdSPT(ByVal ms1 As Integer, ByVal ms2 As Integer, ByVal th As String, ByVal rev As String) As String
         Dim cmd As New OleDbCommand
         cmd.Connection = V_CONN
         cmd.CommandText = "SELECT id FROM trx_header_spt WHERE masa_bln1 = ? AND masa_bln2 = ? AND masa_thn = ? AND rev = ?"
