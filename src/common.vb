@@ -197,8 +197,8 @@ Public Class common
     End Function
 
     ''' <summary>
-    ''' Opens help\eSPT1111DM.htm beside the program with the system's viewer. Every caller passes
-    ''' "" for topic: the help is one page.
+    ''' Opens help\eSPT1111DM.htm beside the program with the system's viewer (on Unix, the desktop's
+    ''' xdg-open). Every caller passes "" for topic: the help is one page.
     ''' </summary>
     Public Sub openHelp(ByVal topic As String)
         Try
@@ -207,7 +207,11 @@ Public Class common
                 SHOW_ERROR("File bantuan tidak ditemukan : " & file)
                 Exit Sub
             End If
-            Process.Start(file)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start(New ProcessStartInfo("xdg-open", """" & file & """") With {.UseShellExecute = False})
+            Else
+                Process.Start(file)
+            End If
         Catch ex As Exception
             SHOW_ERROR("Failed (open_help). Message : " & ex.Message)
         End Try

@@ -444,6 +444,11 @@ Public Class frmMain
         'tampilkan form setting dlu
         Dim fSet As New frmSettingSPT
         fSet.ShowDialog(False)
+        ' The open SPT was deleted: its menus go off, the rest come back on.
+        If V_ID_SPT_OPEN = Nothing Then
+            enableMenu(False)
+            enableMenu(True)
+        End If
         fSet.Dispose()
         fSet = Nothing
     End Sub

@@ -301,16 +301,24 @@ Public Class LoginTests
     End Sub
 
     <Fact>
-    Public Sub HelpOpensTheShippedPageOrTellsWhyNot()
-        Assert.True(IO.File.Exists(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "help", "eSPT1111DM.htm")))
-        Using ui As New UI
-            Dim f As New frmMain
-            f.ToolStripMenuItem8.PerformClick()
-            f.Dispose()
-            ' With no viewer for the page (as on this machine) the failure is told, not thrown.
-            If Environment.OSVersion.Platform = PlatformID.Unix AndAlso Not IO.File.Exists("/usr/bin/xdg-open") Then
-                Assert.StartsWith("Failed (open_help). Message : ", ui.Messages.Single)
-            End If
-        End Using
+    Public Sub HelpMenuHandsTheShippedPageToTheViewer()
+        ' The test's own xdg-open (tests/xdg-open), first on PATH, records the page it is handed.
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim log As String = IO.Path.Combine(dir, "xdg-open.log")
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        IO.File.Delete(log)
+        Environment.SetEnvironmentVariable("PATH", dir & IO.Path.PathSeparator & path)
+        Try
+            Using ui As New UI
+                Dim f As New frmMain
+                f.ToolStripMenuItem8.PerformClick()
+                f.Dispose()
+                Assert.Empty(ui.Messages)
+            End Using
+            Assert.True(UI.WaitFor(Function() IO.File.Exists(log)))
+            Assert.Equal(IO.Path.Combine(dir, "help", "eSPT1111DM.htm"), IO.File.ReadAllText(log).Trim)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
     End Sub
 End Class

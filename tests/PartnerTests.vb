@@ -72,6 +72,25 @@ Public Class PartnerTests
     End Sub
 
     <Fact>
+    Public Sub PartnerNumberAddedTwiceIsRefused()
+        TestDb.Make()
+        TestDb.Exec("INSERT INTO ref_partner (npwp_partner, npwp_or_tin, nama_wp_partner) VALUES ('012345674901000', 0, 'PT Satu')")
+        Using ui As New UI
+            Dim l As New frmListPartner
+            l.Show()
+            OnForm(Of frmInputPartnerDetail)(ui, Sub(f)
+                                                    f.txtNPWP1.Text = "01.234.567.4" : f.txtNPWP2.Text = "901.000" : f.txtNMWP.Text = "PT Dua"
+                                                    f.btSimpan.PerformClick()
+                                                End Sub)
+            l.btTambahNPWP.PerformClick()
+            Assert.Equal("Tidak ada data yang tersimpan.", ui.Messages.Last)
+            l.Close()
+        End Using
+        Assert.Equal(1L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM ref_partner")))
+        Assert.Equal("PT Satu", Partner("nama_wp_partner", "012345674901000"))
+    End Sub
+
+    <Fact>
     Public Sub PartnersImportedFromCsvAndFromA1107Database()
         TestDb.Make()
         Dim csv As String = Path.Combine(Path.GetTempPath(), "partner-" & Guid.NewGuid.ToString("N") & ".csv")

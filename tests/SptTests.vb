@@ -215,6 +215,29 @@ Public Class SptTests
     End Sub
 
     <Fact>
+    Public Sub HapusSptOfTheOpenSptTurnsItsMenusOff()
+        MakeDb()
+        Faktur(3, 0, "PK", 5, "010.000-24.00000001", 1000000, 0)
+        Faktur(4, 0, "PK", 5, "010.000-24.00000002", 1000000, 0)
+        Dim main As New frmMain
+        PostViaMenu(main, 3, "0")
+        PostViaMenu(main, 4, "0")
+        ChooseSpt(main, main.SettingSPTPPN1111DMToolStripMenuItem, 3, "0")
+
+        ' Another SPT than the open one: the menus stay on.
+        ChooseSpt(main, main.HapusSPTToolStripMenuItem, 4, "0", DialogResult.Yes)
+        Assert.True(main.IndukSPT1111DMToolStripMenuItem.Enabled)
+
+        ChooseSpt(main, main.HapusSPTToolStripMenuItem, 3, "0", DialogResult.Yes)
+        Assert.Null(V_ID_SPT_OPEN)
+        Assert.False(main.IndukSPT1111DMToolStripMenuItem.Enabled)
+        Assert.False(main.LampiranToolStripMenuItem.Enabled)
+        Assert.False(main.SuratSetoranPajakToolStripMenuItem.Enabled)
+        Assert.True(main.InputDataToolStripMenuItem.Enabled)
+        main.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub IndukShowsComputesSavesAndRefreshesTheOpenSpt()
         MakeDb()
         Faktur(3, 0, "PK", 5, "010.000-24.00000001", 1000000, 0)

@@ -104,9 +104,9 @@ CREATE TABLE ref_persen_puku (
     prsn_jasa DOUBLE
 );
 
--- Counterparties (lawan transaksi). npwp_or_tin 0: NPWP, 1: passport / TIN.
+-- Counterparties (lawan transaksi), one row per number. npwp_or_tin 0: NPWP, 1: passport / TIN.
 CREATE TABLE ref_partner (
-    npwp_partner TEXT COLLATE NOCASE,
+    npwp_partner TEXT COLLATE NOCASE PRIMARY KEY,
     npwp_or_tin INTEGER DEFAULT 0,
     nama_wp_partner TEXT COLLATE NOCASE,
     alamat_partner TEXT COLLATE NOCASE DEFAULT '',
