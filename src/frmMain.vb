@@ -444,7 +444,7 @@ Public Class frmMain
         'tampilkan form setting dlu
         Dim fSet As New frmSettingSPT
         fSet.ShowDialog(False)
-        ' The open SPT was deleted: its menus go off, the rest come back on.
+        ' With no SPT open any more, the SPT menus go off; the rest stay on.
         If V_ID_SPT_OPEN = Nothing Then
             enableMenu(False)
             enableMenu(True)
