@@ -32,8 +32,6 @@ Public Class csv
             If Not generateCSVDetilAB(errMsg, dt_detilA_header, dt_detilA, id, "A", pb1) Then Return False
             If Not generateCSVDetilAB(errMsg, dt_detilR_header, dt_detilR, id, "R", pb1) Then Return False
 
-            ' Opened with append False, so an existing file at path is overwritten.
-            Dim swFile As StreamWriter = New StreamWriter(path,False)
             Dim str As String = ""
             str = dt_profil + vbCrLf
             pb1.Value = pb1.Value + 1
@@ -52,10 +50,16 @@ Public Class csv
             Dim oCapicom As capcay = New capcay
             ' Only the encrypted form of the assembled text is written; the plain text never
             ' reaches disk.
-            swFile.Write(oCapicom.EncryptString(str))
-            swFile.Flush()
-            swFile.Close()
-            swFile.Dispose()
+            Dim encrypted As String = oCapicom.EncryptString(str)
+            ' Opened with append False, so an existing file at path is overwritten.
+            Dim swFile As StreamWriter = New StreamWriter(path,False)
+            Try
+                swFile.Write(encrypted)
+                swFile.Flush()
+            Finally
+                swFile.Close()
+                swFile.Dispose()
+            End Try
             pb1.Value = pb1.Value + 1
             Return True
         Catch ex As Exception
