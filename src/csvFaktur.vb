@@ -460,8 +460,8 @@ Partial Public Class csvFaktur
                      "'" & ADD_QUOTE_ON_SQL(dt.Cells(13).Value).ToUpper & "', '" & ADD_QUOTE_ON_SQL(noDok) & _
                      "', " & PENGHILANG_TITIK(dt.Cells(22).Value) & ", " & _
                      PENGHILANG_TITIK(dt.Cells(23).Value) & ", " & PENGHILANG_TITIK(dt.Cells(24).Value) & ", '" & ADD_QUOTE_ON_SQL(nmDokGanti) & "', " & _
-                     "'" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" & V_U_NAME_LOGIN & "', '" & _
-                     Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', " & "'" & V_U_NAME_LOGIN & "', " & npwpOrTin & ", 0" & fieldContent & ")"
+                     "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & V_U_NAME_LOGIN & "', '" & _
+                     Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', " & "'" & V_U_NAME_LOGIN & "', " & npwpOrTin & ", 0" & fieldContent & ")"
 
             cmd.CommandText = strSql
             rtAfc = cmd.ExecuteNonQuery()
@@ -484,8 +484,8 @@ Partial Public Class csvFaktur
                     "'PK', " & dt.Cells(3).Value & ", " & nmDok & ", " & jnsDok & ", '" & ADD_QUOTE_ON_SQL(npwp.Trim) & _
                      "', '" & ADD_QUOTE_ON_SQL(nama.Trim).ToUpper & "', " & _
                      "'" & ADD_QUOTE_ON_SQL(dt.Cells(13).Value).ToUpper & "', '" & ADD_QUOTE_ON_SQL(noDok) & "', 0, " & _
-                     "0, 0, '" & ADD_QUOTE_ON_SQL(nmDokGanti) & "', " & "'" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" & V_U_NAME_LOGIN & "', '" & _
-                     Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', " & "'" & V_U_NAME_LOGIN & "', " & npwpOrTin & ", ?, ?, " & "0)"
+                     "0, 0, '" & ADD_QUOTE_ON_SQL(nmDokGanti) & "', " & "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & V_U_NAME_LOGIN & "', '" & _
+                     Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', " & "'" & V_U_NAME_LOGIN & "', " & npwpOrTin & ", ?, ?, " & "0)"
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@jns_dok2", dt.Cells(14).Value)
                 cmd.Parameters.AddWithValue("@jns_dok_pengganti", dt.Cells(14).Value)
@@ -580,8 +580,8 @@ Partial Public Class csvFaktur
                      "'" & ADD_QUOTE_ON_SQL(dt.Cells(13).Value).ToUpper & "', '" & ADD_QUOTE_ON_SQL(noDok) & _
                      "', " & PENGHILANG_TITIK(dt.Cells(22).Value) & ", " & _
                      PENGHILANG_TITIK(dt.Cells(23).Value) & ", " & PENGHILANG_TITIK(dt.Cells(24).Value) & ", '" & ADD_QUOTE_ON_SQL(jnsDokPerolehan) & "', " & _
-                     "'" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" & V_U_NAME_LOGIN & "', '" & _
-                     Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', " & "'" & V_U_NAME_LOGIN & "', " & npwpOrTin & ", 0" & fieldContent & ")"
+                     "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & V_U_NAME_LOGIN & "', '" & _
+                     Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', " & "'" & V_U_NAME_LOGIN & "', " & npwpOrTin & ", 0" & fieldContent & ")"
 
             cmd.CommandText = strSql
             rtAfc = cmd.ExecuteNonQuery()
