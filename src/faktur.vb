@@ -220,7 +220,9 @@ Public Class faktur
             '--
             dres = cmd.ExecuteReader
             dres.Read()
-            Return dres.Item(0)
+            Dim jum As Double = dres.Item(0)
+            dres.Close()
+            Return jum
             '--
         Catch ex As Exception
             errMsg = "Failed (cek_spt). Message : " & ex.Message
@@ -324,7 +326,8 @@ Public Class faktur
 
             Return exist
         Catch ex As Exception
-            Return False
+            ReDim Preserve masaRet(5)
+            Return Not (canDouble Or isPengganti)
         End Try
     End Function
 
@@ -385,7 +388,8 @@ Public Class faktur
 
             Return exist
         Catch ex As Exception
-            Return False
+            ReDim Preserve masaRet(5)
+            Return Not (canDouble Or isPengganti)
         End Try
     End Function
 
@@ -401,6 +405,7 @@ Public Class faktur
                 drd.Read()
                 res = drd.Item(0)
             End If
+            drd.Close()
             Return res
         Catch ex As Exception
             SHOW_ERROR("Failed (get_faktur_counter). Message : " & ex.Message)
@@ -529,6 +534,7 @@ Public Class faktur
                 ppn = 0
                 ppnbm = 0
             End If
+            drd.Close()
         Catch ex As Exception
             errMsg = "Failed (get_faktur_" & id_trans & "). Message : " & ex.Message
         End Try
@@ -596,6 +602,7 @@ Public Class faktur
                 ppn = 0
                 ppnbm = 0
             End If
+            drd.Close()
         Catch ex As Exception
             errMsg = "Failed (get_detail_pk). Message : " & ex.Message
         End Try
@@ -762,7 +769,9 @@ Public Class faktur
             '--
             dres = cmd.ExecuteReader
             dres.Read()
-            Return dres.Item(0)
+            Dim jum As Double = dres.Item(0)
+            dres.Close()
+            Return jum
             '--
         Catch ex As Exception
             errMsg = "Failed (cek_spt). Message : " & ex.Message
