@@ -33,7 +33,7 @@ Public Class frmCreateCSV
             Dim sql As String = ""
             Dim fileName As String = ""
             If dataFaktur.cekFakturA(sql, cbMs1.SelectedIndex + 1, cbMs2.SelectedIndex + 1, txTh.Text, txRev.Text, "-1", "-1") > 0 Then
-                Dim fd As New System.Windows.Forms.FolderBrowserDialog()
+                Using fd As New System.Windows.Forms.FolderBrowserDialog()
                 With fd
                     .RootFolder = Environment.SpecialFolder.Desktop
                     .SelectedPath = "C:\"
@@ -64,11 +64,12 @@ Public Class frmCreateCSV
                         End If
                     End If
                 End With
+                End Using
             Else
                 SHOW_WARNING("Data Faktur Tidak Ditemukan !")
             End If
         Catch ex As Exception
-
+            SHOW_ERROR("Failed (create_csv). Message : " & ex.Message)
         End Try
     End Sub
 
@@ -107,7 +108,7 @@ Public Class frmCreateCSV
                 SHOW_WARNING("Data Faktur Tidak Ditemukan !")
             End If
         Catch ex As Exception
-
+            SHOW_ERROR("Failed (create_csv). Message : " & ex.Message)
         End Try
     End Sub
 
