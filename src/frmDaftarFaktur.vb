@@ -242,6 +242,7 @@ Public Class frmDaftarFaktur
             Else
                 Call onError("Missing data on DB (get_trans).")
             End If
+            reader.Close()
 
         Catch ex As Exception
             Call onError("Failed (get_trans). Message : " + ex.Message)
@@ -270,6 +271,7 @@ Public Class frmDaftarFaktur
             Else
                 Call onError("Missing data on DB (get_docs).")
             End If
+            reader.Close()
 
             ' The document type filter is only usable on the PK list.
             cbFJDok.Enabled = IIf(jnsFktr = "PK", True, False)
@@ -331,6 +333,7 @@ Public Class frmDaftarFaktur
             Else
                 btPosting.Enabled = False
             End If
+            reader.Close()
 
         Catch ex As Exception
             Call onError("Failed (get_faktur). Message : " + ex.Message)
