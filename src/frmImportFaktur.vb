@@ -122,17 +122,25 @@ Public Class frmImportFaktur
           strMsg = ""
           ' Cells(1) is the hidden jns_trans column; "PK" rows are saved as output invoices and
           ' every other value as input invoices.
+          Dim insertOk As Boolean
           If dgLoad.Rows(i).Cells(1).Value = "PK" Then
-            importCSV.insertPKImporCSV(strMsg, dgLoad.Rows(i), stID_Header)
+            insertOk = importCSV.insertPKImporCSV(strMsg, dgLoad.Rows(i), stID_Header)
           Else
-            importCSV.insertPMImporCSV(strMsg, dgLoad.Rows(i), stID_Header)
+            insertOk = importCSV.insertPMImporCSV(strMsg, dgLoad.Rows(i), stID_Header)
+          End If
+          If Not insertOk Then
+            countError += 1
+            arr_De(0) = countError
+            arr_De(1) = i + 1
+            arr_De(2) = strMsg
+            dgErr.Rows.Add(arr_De)
           End If
         End If
 
         pb1.Value += 1
       Next
 
-      ' The success count is the row count minus validation failures only.
+      ' The success count is the row count minus validation and save failures.
       SHOW_INFO("Hasil Import CSV Faktur Pajak : " &
                 vbCrLf & "Jumlah Data = " & dgLoad.Rows.Count & " baris" &
                 vbCrLf & "Berhasil Load = " & dgLoad.Rows.Count - countError & " baris" &
