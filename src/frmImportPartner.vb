@@ -116,6 +116,7 @@ Public Class frmImportPartner
 
                 koneksi.ConnectionString = connString
                 koneksi.Open()
+                Try
 
                 query = "SELECT * FROM partner_info"
                 adapter = New oledb.OleDbDataAdapter(query, koneksi)
@@ -151,7 +152,9 @@ Public Class frmImportPartner
 
                 Me.btImport.Enabled = True
 
-                koneksi.Close()
+                Finally
+                    koneksi.Close()
+                End Try
             End If
 
         Catch ex As Exception
