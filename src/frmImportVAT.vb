@@ -97,7 +97,7 @@ Public Class frmImportVAT
                 err_msg_csv = ""
                 invalid = 0
                 ' Load-time errors are discarded, so dgErr lists only this run's validation
-                ' failures.
+                ' and insert failures.
                 dgErr.Rows.Clear() : pb1.Minimum = 0
                 pb1.Maximum = dgLoad.RowCount : pb1.Value = 0
                 For it = 0 To dgLoad.RowCount - 1 Step 1
@@ -119,9 +119,16 @@ Public Class frmImportVAT
                         dgErr.Rows.Add(arrsatuan)  'dataGrid invalid
                     Else
                         err_msg = ""
-                        ' The insert result is not counted, so "Berhasil Load" is every row that
-                        ' passed validation.
+                        ' A row whose insert reports an error is counted as failed, so "Berhasil
+                        ' Load" is every row that passed validation and was inserted.
                         csv.insertPKImporCSV(err_msg, dgLoad.Rows(it), err_msg_csv)
+                        If err_msg <> "" Then
+                            invalid += 1
+                            arrsatuan(0) = invalid
+                            arrsatuan(1) = it + 1
+                            arrsatuan(2) = err_msg
+                            dgErr.Rows.Add(arrsatuan)  'dataGrid invalid
+                        End If
                     End If
                     pb1.Value = pb1.Value + 1
                 Next
