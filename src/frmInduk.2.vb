@@ -8,7 +8,7 @@ Partial Public Class frmInduk
     Sub hitungBagI()
         ' Output tax is 10% of the amount in Ia, rounded down to whole rupiah. For example,
         ' 1.234.567 gives 123.456,7, which is shown as 123.456.
-        txIa.Text = FORMAT_RUPIAH(txIa.Text, False) : ppnIIa1 = Double.Parse(txIa.Text) * 10 / 100 : txIIa1.Text = FORMAT_RUPIAH(Math.Floor(ppnIIa1), False)
+        txIa.Text = FORMAT_RUPIAH(txIa.Text, False) : ppnIIa1 = Double.Parse(PENGHILANG_TITIK(txIa.Text)) * 10 / 100 : txIIa1.Text = FORMAT_RUPIAH(Math.Floor(ppnIIa1), False)
         ' The credited portion is taken from the already floored text of IIa1, so rounding happens
         ' before the percentage is applied. For example, IIa1 of 123.456 at 20% gives 24.691,2,
         ' which is shown as 24.691. The percentage box is left blank when Ia is zero.
@@ -36,9 +36,10 @@ Partial Public Class frmInduk
                 opsiKBLBPembetulan()
             End If
         Catch ex As Exception
-            ' If any parse fails, Ib is reset to "0", but nothing is recalculated, so the
-            ' dependent fields keep their old values.
+            ' If any parse fails, the error is shown and Ib is reset to "0", but nothing is
+            ' recalculated, so the dependent fields keep their old values.
             txIb.Text = "0"
+            SHOW_ERROR("Failed (hitung_ib). Message : " & ex.Message)
         End Try
 
     End Sub
