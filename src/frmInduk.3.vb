@@ -172,8 +172,8 @@ Partial Public Class frmInduk
                                 PENGHILANG_TITIK(txIVe.Text) & ",'01/01/1990', " & _
                             "?, " & _
                             "?, ?, 0, " & _
-                            "'" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', ?, '" & _
-                            Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', " & _
+                            "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', ?, '" & _
+                            Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', " & _
                             "?)"
                 cmd.Parameters.AddWithValue("@iid2tgl", If(PENGHILANG_TITIK(txIId2.Text) = "0", "  -    ", mtxIId2tgl.Text))
                 cmd.Parameters.AddWithValue("@iif", PENGHILANG_TITIK(txIIf.Text))
@@ -340,9 +340,13 @@ Partial Public Class frmInduk
 
                 Else
                     onError("Nilai Persen tidak ada", "err")
+                    readerHasil.Close()
+                    Exit Sub
                 End If
             Else
                 onError("Data Profile Belum Di isi", "err")
+                readerHasil.Close()
+                Exit Sub
             End If
             readerHasil.Close()
 
