@@ -163,8 +163,8 @@ Partial Public Class frmInduk
                     ibpuku = sqlReader.Item(0)
                     Label122.Text = "Nilai PPN yang kurang atau (lebih) bayar pada SPT yang dibetulkan sebelmnya : Rp. " & FORMAT_RUPIAH(ibpuku, False)
 
-                    sqlReader.Close()
                 End If
+                sqlReader.Close()
             End If
 
             sSql = "SELECT flagpuku, flagku FROM ref_profile "
@@ -385,6 +385,8 @@ Partial Public Class frmInduk
             End If
         Catch ex As Exception
             onError("Failed (get_data). Message : " & ex.Message, "err")
+        Finally
+            If sqlReader IsNot Nothing AndAlso Not sqlReader.IsClosed Then sqlReader.Close()
         End Try
     End Sub
 
@@ -485,6 +487,8 @@ Partial Public Class frmInduk
             End If
         Catch ex As Exception
             onError("Failed (get_data). Message : " & ex.Message, "err")
+        Finally
+            If sqlReader IsNot Nothing AndAlso Not sqlReader.IsClosed Then sqlReader.Close()
         End Try
     End Sub
 

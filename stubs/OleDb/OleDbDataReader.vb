@@ -8,6 +8,7 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbDataReader
+        Implements IDisposable
         Friend ReadOnly Names As New List(Of String)
         Friend ReadOnly Rows As New List(Of Object())
         Private _row As Integer = -1
@@ -58,8 +59,18 @@ Namespace Global.System.Data.OleDb
             Return _row < Rows.Count
         End Function
 
+        Public ReadOnly Property IsClosed As Boolean
+            Get
+                Return _closed
+            End Get
+        End Property
+
         Public Sub Close()
             _closed = True
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
         End Sub
 
         Default Public ReadOnly Property Item(ByVal ordinal As Integer) As Object
