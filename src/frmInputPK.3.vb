@@ -137,6 +137,7 @@ Partial Public Class frmInputPK
             Else
                 onError("Missing data on DB (get_fk_edit).", "err")
             End If
+            vDR.Close()
         Catch ex As Exception
             onError("Failed (get_fk_edit). Message : " & ex.Message, "err")
         End Try
@@ -177,8 +178,10 @@ Partial Public Class frmInputPK
                 While vDR.Read
                     cbJnsTrans.Items.Add(vDR("id_transaksi") & " - " & vDR("nm_transaksi"))
                 End While
+                vDR.Close()
                 cbJnsTrans.SelectedIndex = 0
             Else
+                vDR.Close()
                 onError("Missing data on DB (get_trans).", "err")
             End If
         Catch ex As Exception
@@ -291,14 +294,18 @@ Partial Public Class frmInputPK
             If vDR.HasRows Then
                 If txtJnsTrans.Text = "4" Then
                     vDR.Read()
-                    txtDtlTransEks.Text = vDR("id_trans_dtl")
+                    Dim idDtlEks As String = vDR("id_trans_dtl")
+                    vDR.Close()
+                    txtDtlTransEks.Text = idDtlEks
                 Else
                     While vDR.Read
                         cbDtlTrans.Items.Add(vDR("id_trans_dtl") & " - " & vDR("nm_transaksi"))
                     End While
+                    vDR.Close()
                     cbDtlTrans.SelectedIndex = 0
                 End If
             Else
+                vDR.Close()
                 onError("Missing data on DB (get_detail).", "err")
             End If
         Catch ex As Exception
@@ -406,15 +413,19 @@ Partial Public Class frmInputPK
                 ' does not touch cbDok.
                 If txtJnsTrans.Text = "4" Or txtDtlTrans.Text = "10" Then
                     vDR.Read()
-                    txtDokEks.Text = vDR("id_dok")
+                    Dim idDokEks As String = vDR("id_dok")
+                    vDR.Close()
+                    txtDokEks.Text = idDokEks
                 Else
                     cbDok.Items.Clear()
                     While vDR.Read
                         cbDok.Items.Add(vDR("id_dok") & " - " & vDR("nama_dokumen"))
                     End While
+                    vDR.Close()
                     cbDok.SelectedIndex = 0
                 End If
             Else
+                vDR.Close()
                 onError("Missing data on DB (get_docs).", "err")
             End If
         Catch ex As Exception
