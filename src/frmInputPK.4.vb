@@ -144,6 +144,7 @@ Partial Public Class frmInputPK
             Else
                 onError("Missing data on DB (get_docs_change).", "err")
             End If
+            dr_com.Close()
         Catch ex As Exception
             onError("Failed (get_docs_change). Message : " & ex.Message, "err")
         End Try
@@ -151,6 +152,7 @@ Partial Public Class frmInputPK
     Private Sub cbDokC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDokC.SelectedIndexChanged
         ' The id is the text before " - ", in the "id - nm_dok" form built by addDokPengganti. For
         ' example, "1 - Name" gives "1".
+        If cbDokC.SelectedIndex < 0 Then Exit Sub
         Dim r_data() As String = Split(cbDokC.Items(cbDokC.SelectedIndex), " - ")
         txtDokC.Text = r_data(0)
     End Sub
@@ -381,7 +383,9 @@ Partial Public Class frmInputPK
                     If dr_com.HasRows Then
                         dr_com.Read()
                         txtNamaWP.Text = dr_com.Item("nama_wp_partner")
+                        dr_com.Close()
                     Else
+                        dr_com.Close()
                         With New frmInputPartner
                             If (.ShowDialog(chkTin.Checked, txtNPWP.Text.Trim, txtTin.Text.Trim, False) = _
                                 Windows.Forms.DialogResult.Yes) = False Then
