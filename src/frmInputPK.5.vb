@@ -234,10 +234,10 @@ Partial Public Class frmInputPK
                             ' vPK(4) stays Nothing unless noDokPKExist filled it, so idPengganti
                             ' can be cleared here.
                             idPengganti = vPK(4)
-                            ' getValNR is always called here, and all three amounts are always
-                            ' parsed, whatever the document type. A non-numeric amount throws and
-                            ' ends in the catch block.
-                            If txtDok.Text = "2" And txtDokC.Text = "1" And _
+                            ' getValNR is called, and the three amounts are parsed, only for
+                            ' document type 2 with txtDokC "1". A non-numeric amount then throws
+                            ' and ends in the catch block.
+                            If txtDok.Text = "2" AndAlso txtDokC.Text = "1" AndAlso _
                                 Not fakt.getValNR(vMsg, getNoDok(True), "PK", Double.Parse(PENGHILANG_TITIK(txtDPP.Text)), _
                                                   Double.Parse(PENGHILANG_TITIK(txtPPN.Text)), _
                                                   Double.Parse(PENGHILANG_TITIK(txtPPnBM.Text))) Then
@@ -286,9 +286,9 @@ Partial Public Class frmInputPK
                 End If
             End If
 
-            ' Entries with the TIN box checked need PPN of at least V_VAT_REFUND. This check comes
-            ' before the empty-PPN check.
-            If chkTin.Checked And Double.Parse(PENGHILANG_TITIK(txtPPN.Text)) < V_VAT_REFUND Then
+            ' Entries with the TIN box checked need PPN of at least V_VAT_REFUND. A blank PPN is
+            ' left to the empty-PPN check.
+            If chkTin.Checked AndAlso txtPPN.Text.Trim <> "" AndAlso Double.Parse(PENGHILANG_TITIK(txtPPN.Text)) < V_VAT_REFUND Then
                 SHOW_WARNING("PPN untuk VAT Refund minimal Rp. " & FORMAT_RUPIAH(V_VAT_REFUND, False))
                 txtPPN.Focus()
                 txtPPN.SelectAll()
@@ -332,8 +332,8 @@ Partial Public Class frmInputPK
                 ", " & sqlNum(dok) & ", '" & ADD_QUOTE_ON_SQL(tin.Trim) & "', '" & ADD_QUOTE_ON_SQL(nama.Trim).ToUpper & "', " & _
                 "'" & ADD_QUOTE_ON_SQL(getNoDok(False)).ToUpper & "', '" & ADD_QUOTE_ON_SQL(tglDok) & "', 0, " & _
                 "0, 0, '" & ADD_QUOTE_ON_SQL(ket) & "', " & _
-                "'" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', '"
-        sql &= Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', " & _
+                "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', '"
+        sql &= Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', " & _
             sqlNum(isTin) & ", " & sqlNum(txtDokC.Text) & ", " & IIf(txtGantiDok.Visible, "2", "0") & ", 0)"
         Return sql
     End Function
@@ -363,7 +363,7 @@ Partial Public Class frmInputPK
                   "nama = '" & ADD_QUOTE_ON_SQL(nama.Trim).ToUpper & "', " & _
                   "no_dok = '" & ADD_QUOTE_ON_SQL(getNoDok(False)).ToUpper & "', " & _
                   " tgl_dok = '" & ADD_QUOTE_ON_SQL(tglDok) & "', dpp = 0, ppn = 0, " & _
-                  " ppnbm = 0, ket = '', date_update = '" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', " & _
+                  " ppnbm = 0, ket = '', date_update = '" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', " & _
                   " user_update = '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', npwp_or_tin = " & sqlNum(isTin) & ", jns_dok2 = " & _
                   sqlNum(txtDokC.Text) & ", " & _
                   " jns_dok_pengganti = " & IIf(txtGantiDok.Visible, "2", "0") & ", fg_posting = 0 " & _
@@ -401,8 +401,8 @@ Partial Public Class frmInputPK
                  ", " & sqlNum(dok) & ", '" & ADD_QUOTE_ON_SQL(tin.Trim) & "', '" & ADD_QUOTE_ON_SQL(nama.Trim).ToUpper & "', " & _
                  "'" & ADD_QUOTE_ON_SQL(getNoDok(False)).ToUpper & "', '" & ADD_QUOTE_ON_SQL(tglDok) & "', " & sqlNum(PENGHILANG_TITIK(txtDPP.Text)) & ", " & _
                  sqlNum(PENGHILANG_TITIK(txtPPN.Text)) & ", " & sqlNum(PENGHILANG_TITIK(txtPPnBM.Text)) & ", '" & ADD_QUOTE_ON_SQL(ket) & "', " & _
-                 "'" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', '" & _
-                    Date.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', " & _
+                 "'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', '" & _
+                    Date.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', '" & ADD_QUOTE_ON_SQL(V_U_NAME_LOGIN) & "', " & _
                     sqlNum(isTin) & ", 0" & val & ")"
     End Function
 

@@ -284,7 +284,7 @@ Public Class InvoiceTests
     Public Sub VatRefundLimitIsSetAndChecked()
         Login()
         TestDb.Exec("INSERT INTO ref_partner (npwp_partner, npwp_or_tin, nama_wp_partner) VALUES ('A1234567', 1, 'JOHN TOURIST')")
-        Using ui As New UI(DialogResult.OK, DialogResult.OK, DialogResult.No)
+        Using ui As New UI(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.No)
             Dim main As New frmMain
             main.Show()
             Dim shown As String = ""
@@ -305,13 +305,15 @@ Public Class InvoiceTests
                 PickPartner(ui, pk.Button1)
                 Assert.Equal("A1234567", pk.txtTin.Text)
                 pk.txtDok3.Text = "00000001" : pk.dtDok.Text = "10/03/2015"
-                pk.txtDPP.Text = "7.000.000" : pk.txtPPN.Text = "700.000"
+                pk.txtDPP.Text = "7.000.000" : pk.txtPPN.Text = ""
+                pk.btnSimpan.PerformClick()
+                pk.txtPPN.Text = "700.000"
                 pk.btnSimpan.PerformClick()
                 pk.txtDPP.Text = "7.500.000" : pk.txtPPN.Text = "750.000"
                 pk.btnSimpan.PerformClick()
             End Sub)
             d.btBaru.PerformClick()
-            Assert.Equal("PPN untuk VAT Refund minimal Rp. 750.000", ui.Messages(1))
+            Assert.Equal({"PPN tidak boleh kosong.", "PPN untuk VAT Refund minimal Rp. 750.000"}, ui.Messages.Skip(1).Take(2))
             Assert.Equal({"060.000-15.00000001"}, Rows(d.dg, 6))
             Assert.Equal("A1234567", d.dg.Rows(0).Cells(3).Value)
             main.Dispose()
