@@ -51,7 +51,7 @@ Partial Public Class frmInputPK
                                       ", ppn = " & PENGHILANG_TITIK(txtPPN.Text) & _
                                       ",  ppnbm = " & PENGHILANG_TITIK(txtPPnBM.Text) & _
                                       ", ket = '" & ADD_QUOTE_ON_SQL(ket) & "'" & _
-                                      ", date_update = '" & DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss") & "'" & _
+                                      ", date_update = '" & DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss") & "'" & _
                                       ",  user_update = '" & ADD_QUOTE_ON_SQL(mdlCommon.V_U_NAME_LOGIN) & "'" & _
                                       ", npwp_or_tin = " & isTin & _
                                       ", fg_posting = 0" & _
@@ -369,7 +369,7 @@ Partial Public Class frmInputPK
     End Sub
 
     Private Sub txtDok2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDok2.Click, txtDok0.Click
-        txtDok2.SelectAll()
+        DirectCast(sender, TextBoxBase).SelectAll()
     End Sub
 
     Private Sub txtDok3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDok3.Click
@@ -701,7 +701,7 @@ Partial Public Class frmInputPK
             "id_trans = " & sqlInt(txtJnsTrans.Text)
 
             Dim comm As New OleDb.OleDbCommand(sql, mdlCommon.V_CONN)
-            Dim rd As OleDbDataReader = comm.ExecuteReader()
+            Using rd As OleDbDataReader = comm.ExecuteReader()
 
             If rd.HasRows Then
                 rd.Read()
@@ -714,6 +714,7 @@ Partial Public Class frmInputPK
                 txtPPN.Text = 0
                 txtPPnBM.Text = 0
             End If
+            End Using
         Catch ex As Exception
             mdlCommon.SHOW_ERROR("Failed (get_ref_pengganti). Message : " & ex.Message)
         End Try
