@@ -101,7 +101,7 @@ Public Class frmInputPM
             sqlstr = "SELECT tx.id_trans AS id_trx, rt.nm_transaksi AS nm_trx, tx.id_trans_dtl AS id_trx_dtl, rl.nm_transaksi AS nm_trx_dtl,  " & _
                      "tx.jns_dok AS id_dok, rd.nama_dokumen AS nm_dok, tx.jns_dok2 AS id_dok2,  " & _
                      "tx.npwp_or_tin AS nptin, tx.npwp AS npwp, tx.nama AS nama,  tx.no_dok AS no_dok, tx.tgl_dok AS tgl_dok, tx.dpp AS dpp, tx.ppn AS ppn, tx.ppnbm AS ppnbm,  " & _
-                     "tx.jns_dok_pengganti AS dok_pengganti, tx.ket AS ket, tx.tgl_dok2 AS tgl_dok2  " & _
+                     "tx.jns_dok_pengganti AS dok_pengganti, tx.ket AS ket, tx.tgl_dok2 AS tgl_dok2, tx.id_edit AS id_edit  " & _
                      "FROM trx_bukti_potong tx, ref_trans rt, ref_trans_dtl rl, ref_fktr_pm rd  " & _
                      "WHERE tx.id = ? AND tx.id_trans = rt.id_transaksi AND tx.id_trans_dtl = rl.id_transaksi " & _
                      " AND tx.jns_dok = rd.id"
@@ -121,6 +121,7 @@ Public Class frmInputPM
                 txtDok.Text = result.Item("id_dok")
 
                 dokEditAwal = result.Item("id_dok")
+                If dokEditAwal = "7" And Not IsDBNull(result.Item("id_edit")) Then idPengganti = result.Item("id_edit")
 
                 If txtDokC.Enabled Then cbDokC.SelectedIndex = (result.Item("id_dok2") - 1)
 
@@ -155,6 +156,7 @@ Public Class frmInputPM
             Else
                 onError("Missing data on DB (get_fm_edit).", "err")
             End If
+            result.Close()
         Catch ex As Exception
             onError("Failed (get_fk_edit). Message : " & ex.Message, "err")
         End Try
@@ -180,8 +182,10 @@ Public Class frmInputPM
                 While result.Read()
                     cbJnsTrans.Items.Add(result.Item("id_transaksi") & " - " & result.Item("nm_transaksi"))
                 End While
+                result.Close()
                 cbJnsTrans.SelectedIndex = 0
             Else
+                result.Close()
                 onError("Missing data on DB (get_trans).", "err")
             End If
         Catch ex As Exception
@@ -260,6 +264,7 @@ Public Class frmInputPM
             Else
                 onError("Missing data on DB (get_detail).", "err")
             End If
+            result.Close()
         Catch ex As Exception
             onError("Failed (get_detail). Message : " & ex.Message, "err")
         End Try
@@ -353,6 +358,7 @@ Public Class frmInputPM
             Else
                 onError("Missing data on DB (get_docs).", "err")
             End If
+            result.Close()
         Catch ex As Exception
             onError("Failed (get_docs). Message : " & ex.Message, "err")
         End Try
@@ -488,12 +494,14 @@ Public Class frmInputPM
             Else
                 onError("Missing data on DB (get_docs_change).", "err")
             End If
+            result.Close()
         Catch ex As Exception
             onError("Failed (get_docs_change). Message : " & ex.Message, "err")
         End Try
     End Sub
 
     Private Sub cbDokC_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbDokC.SelectedIndexChanged
+        If cbDokC.SelectedIndex < 0 Then Exit Sub
         Dim temp() As String
         temp = Split(cbDokC.Items(cbDokC.SelectedIndex), " - ")
         txtDokC.Text = temp(0)
@@ -646,7 +654,9 @@ Public Class frmInputPM
                 If result.HasRows Then  'ada data
                     result.Read()
                     txtNamaWP.Text = result.Item("nama_wp_partner")
+                    result.Close()
                 Else
+                    result.Close()
                     Dim fPart As New frmInputPartner
                     If fPart.ShowDialog(False, txtNPWP.Text.Trim, "false", False) <> Windows.Forms.DialogResult.Yes Then
                         onError("Anda belum menginput data Lawan Traksaksi.", "warn")
@@ -852,9 +862,9 @@ Public Class frmInputPM
                        "" & dppPpn & ", " & _
                        "" & PENGHILANG_TITIK(txtPPnBM.Text) & ", " & _
                        "?, " & _
-                       "'" & System.DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', " & _
+                       "'" & System.DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', " & _
                        "'" & V_U_NAME_LOGIN & "', " & _
-                       "'" & System.DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss") & "', " & _
+                       "'" & System.DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss") & "', " & _
                        "'" & V_U_NAME_LOGIN & "', " & _
                        "" & isTin & ", " & _
                        "0" & add2 & ")"
@@ -888,7 +898,7 @@ Public Class frmInputPM
                         ", ppn = " & PENGHILANG_TITIK(txtPPN.Text) & _
                         ",  ppnbm = " & PENGHILANG_TITIK(txtPPnBM.Text) & _
                         ", ket = ?" & _
-                        ", date_update = '" & System.DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss") & "'" & _
+                        ", date_update = '" & System.DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss") & "'" & _
                         ",  user_update = '" & V_U_NAME_LOGIN & "'" & _
                         ", npwp_or_tin = " & isTin & ", fg_posting = 0" & add1 & _
                         " WHERE tx.id = " & idTrx
@@ -1294,6 +1304,7 @@ Public Class frmInputPM
                 txtDPP.Text = 0 : txtPPN.Text = 0
                 txtPPnBM.Text = 0
             End If
+            result.Close()
         Catch ex As Exception
             SHOW_ERROR("Failed (get_ref_pengganti). Message : " & ex.Message)
         End Try
