@@ -119,7 +119,7 @@ Public Class frmInputPartner
         Try
             Dim qString As String = "SELECT id, nm_jns_wp FROM ref_jns_wp ORDER BY id"
             Dim qCommand As New OleDbCommand(qString, V_CONN)
-            Dim dataRead As OleDbDataReader = qCommand.ExecuteReader
+            Using dataRead As OleDbDataReader = qCommand.ExecuteReader
             cbJnsWP.Items.Clear()
             If dataRead.HasRows Then
                 Dim rowCount As Integer = -1
@@ -131,6 +131,7 @@ Public Class frmInputPartner
             Else
                 onError("Missing data on DB (get_jns_wp).")
             End If
+            End Using
         Catch ex As Exception
             onError("Failed (get_jns_wp). Message : " & ex.Message)
         End Try
@@ -149,7 +150,7 @@ Public Class frmInputPartner
                 ' filled.
                 qCommand.Parameters.AddWithValue("@npwp_partner", _
                     CStr(IIf(isInputTin, txtTin.Text.Trim, Replace(Replace(txtNPWP.Text.Trim, ".", ""), "-", "").Trim)))
-                Dim dataRead As OleDbDataReader = qCommand.ExecuteReader
+                Using dataRead As OleDbDataReader = qCommand.ExecuteReader
                 If dataRead.HasRows Then
                     Dim rowCount As Integer = -1
                     dataRead.Read()
@@ -159,6 +160,7 @@ Public Class frmInputPartner
                 Else
                     onError("Missing data on DB (get_jns_wp).")
                 End If
+                End Using
             Catch ex As Exception
                 onError("Failed (get_jns_wp). Message : " & ex.Message)
             End Try
