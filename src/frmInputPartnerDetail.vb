@@ -165,7 +165,7 @@ Public Class frmInputPartnerDetail
             ' Items are built as "id - name" in id order; the edit load relies on this order.
             Dim SQL As String = "SELECT id, nm_jns_wp FROM ref_jns_wp ORDER BY id"
             Dim cmd As OleDbCommand = New OleDbCommand(SQL, V_CONN)
-            Dim r As OleDbDataReader = cmd.ExecuteReader
+            Using r As OleDbDataReader = cmd.ExecuteReader
 
             cbJnsWP.Items.Clear()
             If (r.HasRows) Then
@@ -180,6 +180,7 @@ Public Class frmInputPartnerDetail
             Else
                 onError("Missing data on DB (get_jns_wp).", "err")
             End If
+            End Using
 
         Catch ex As Exception
             onError("Failed (get_jns_wp). Message : " & ex.Message, "err")
@@ -201,7 +202,7 @@ Public Class frmInputPartnerDetail
                 ' the lookup matches saved rows.
                 cmd.Parameters.AddWithValue("@npwp_partner", _
                         IIf(isInputTin, txtTin.Text.Trim(), Replace(Replace(txtNPWP1.Text.Trim() & txtNPWP2.Text.Trim(), ".", ""), "-", "").Trim()))
-                Dim r As OleDbDataReader = cmd.ExecuteReader
+                Using r As OleDbDataReader = cmd.ExecuteReader
 
                 If (r.HasRows) Then
 
@@ -222,6 +223,7 @@ Public Class frmInputPartnerDetail
                 Else
                     onError("Missing data on DB (get_jns_wp).", "err")
                 End If
+                End Using
 
             Catch ex As Exception
                 onError("Failed (get_jns_wp). Message : " & ex.Message, "err")
