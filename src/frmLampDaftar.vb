@@ -199,6 +199,7 @@ Public Class frmLampDaftar
                 Case "A" : showA(dr)
                 Case "R" : showR(dr)
             End Select
+            dr.Close()
         Catch ex As Exception
             onError("Failed (get_faktur). Message : " & ex.Message)
         End Try
