@@ -78,6 +78,7 @@ Public Class frmPersen
             Else
                 MessageBox.Show("Data Persen Tidak ada")
             End If
+            dbRead.Close()
 
         Catch ex As Exception
             MessageBox.Show("Failed (ref_persen). Message : " & ex.Message)
@@ -112,6 +113,7 @@ Public Class frmPersen
         End If
     End Sub
     Private Function nilaiPrsn() As Boolean
+        Dim nilai As Double
         Dim prsnBrng As String
         prsnBrng = txPrsnBrng.Text
         If prsnBrng.ToString.Trim = "" Then
@@ -119,7 +121,7 @@ Public Class frmPersen
             txPrsnBrng.Focus()
             txPrsnBrng.SelectAll()
             Return False
-        ElseIf Not (Double.Parse(prsnBrng.ToString.Trim) > -1 And Double.Parse(prsnBrng.ToString.Trim) < 101) Then
+        ElseIf Not (Double.TryParse(prsnBrng.ToString.Trim, nilai) AndAlso nilai > -1 AndAlso nilai < 101) Then
             MessageBox.Show("Nilai Persen Penyerahan Barang Harus Diisi 0 s.d. 100.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             txPrsnBrng.Focus()
             txPrsnBrng.SelectAll()
@@ -134,7 +136,7 @@ Public Class frmPersen
             txPrsnJs.Focus()
             txPrsnJs.SelectAll()
             Return False
-        ElseIf Not (Double.Parse(prsnJs.ToString.Trim) > -1 And Double.Parse(prsnJs.ToString.Trim) < 101) Then
+        ElseIf Not (Double.TryParse(prsnJs.ToString.Trim, nilai) AndAlso nilai > -1 AndAlso nilai < 101) Then
             MessageBox.Show("Nilai Persen Penyerahan Jasa Harus Diisi 0 s.d. 100.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             txPrsnJs.Focus()
             txPrsnJs.SelectAll()
