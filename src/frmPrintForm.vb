@@ -36,7 +36,7 @@ Public Class frmPrintForm
 
     Private Sub getSPT(Optional ByVal opt As String = "")
         Dim dbCmdSPT As OleDbCommand
-        Dim dbRdrSPT As OleDbDataReader
+        Dim dbRdrSPT As OleDbDataReader = Nothing
         Dim bk As String
         Dim r As Integer = 0
         Dim RowSPT() As String
@@ -105,16 +105,18 @@ Public Class frmPrintForm
             If r > 0 Then dgSPT.Rows(0).Selected = True
         Catch ex As Exception
             MessageBox.Show("DB command failed (get_formulir). Message : " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        Finally
+            If dbRdrSPT IsNot Nothing Then dbRdrSPT.Close()
         End Try
     End Sub
 
     Private Sub btnCari_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCari.Click
         Dim opt As String = ""
 
-        ' If the year box is empty, the message is shown but opt stays empty, so the unfiltered
-        ' list is still loaded below.
+        ' If the year filter is ticked and the year box is empty, the message is shown but opt
+        ' stays empty, so the unfiltered list is still loaded below.
         If chkMasa.Checked Or chkThPjk.Checked Then
-            If txtThnPjk.Text.Trim = "" Then
+            If chkThPjk.Checked And txtThnPjk.Text.Trim = "" Then
                 MessageBox.Show("Tahun Pajak tidak boleh kosong.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Else
                 opt = "WHERE "

@@ -51,6 +51,13 @@ Public Class PrintTests
                 Dim grid = Function() (From r In pf.dgSPT.Rows.Cast(Of DataGridViewRow) Select r.Cells(1).Value & "|" & r.Cells(2).Value).ToList
                 Assert.Equal({"SPT Induk|Februari - 2023", "SPT Induk|Januari - 2024", "Lampiran A|Januari - 2024", "Lampiran R|Januari - 2024"}, grid())
 
+                ' The month filter alone needs no year.
+                pf.chkMasa.Checked = True : pf.txtThnPjk.Text = ""
+                pf.cbMasaPjk1.SelectedIndex = 1 : pf.cbMasaPjk2.SelectedIndex = 1
+                pf.btnCari.PerformClick()
+                Assert.Equal({"SPT Induk|Februari - 2023"}, grid())
+                pf.chkMasa.Checked = False
+
                 pf.chkThPjk.Checked = True
                 pf.txtThnPjk.Text = "2024"
                 pf.btnCari.PerformClick()
