@@ -31,9 +31,9 @@ Public Class frmProfile
     End Sub
 
     Private Function loadProfile() As Boolean
+        Dim dr As OleDbDataReader = Nothing
         Try
             Dim command As OleDbCommand = New OleDbCommand
-            Dim dr As OleDbDataReader
             command.Connection = V_CONN
             command.CommandText = "SELECT * FROM ref_profile"
             dr = command.ExecuteReader()
@@ -55,10 +55,9 @@ Public Class frmProfile
                 txtUsaha.Text = dr("merek_usaha").ToString
                 txtTh1.Text = dr("th1").ToString
                 txtTh2.Text = dr("th2").ToString
-                ' CInt of an empty or NULL column throws. That is caught below and makes
-                ' loadProfile return False.
-                cmbUshTtu.SelectedIndex = CInt(dr("flagku").ToString)
-                txtPenomoran.SelectedIndex = CInt(dr("flagfaktur").ToString)
+                ' An empty or NULL flag column leaves the selection as it was.
+                If dr("flagku").ToString.Trim <> "" Then cmbUshTtu.SelectedIndex = CInt(dr("flagku").ToString)
+                If dr("flagfaktur").ToString.Trim <> "" Then txtPenomoran.SelectedIndex = CInt(dr("flagfaktur").ToString)
                 txtNmTTD.Text = dr("nmpemimpin").ToString
                 txtJabTTD.Text = dr("jabpemimpin").ToString
                 txtNmKuasa.Text = dr("nmpjspt").ToString
@@ -86,6 +85,7 @@ Public Class frmProfile
             dr.Close()
             Return True
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             MessageBox.Show("DB command failed (load_profile). Message : " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
@@ -214,8 +214,8 @@ Public Class frmProfile
             val_prf_npkp = txtNPKP.Text
             If comn.cekNPWP(Mid(Replace(Replace(txtNPKP.Text, ".", ""), "-", ""), 1, 9), "", "") = False Then
                 MessageBox.Show("Nomor Pengukuhan Pengusaha Kena Pajak salah.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                txtNPWP.Focus()
-                txtNPWP.SelectAll()
+                txtNPKP.Focus()
+                txtNPKP.SelectAll()
                 Return False
             End If
             If val_prf_npkp.ToString.Trim = "" Or val_prf_npkp.Length <> 20 Or IsNumeric(Replace(Replace(val_prf_npkp.Trim, ".", ""), "-", "")) = False Then
@@ -306,7 +306,7 @@ Public Class frmProfile
             txtTh1.Focus()
             txtTh1.SelectAll()
             Return False
-        ElseIf Not (Double.Parse(val_prf_th1.ToString.Trim) > 0 And Double.Parse(val_prf_th1.ToString.Trim) < 13) Then
+        ElseIf Not IsNumeric(val_prf_th1.ToString.Trim) OrElse Not (Double.Parse(val_prf_th1.ToString.Trim) > 0 And Double.Parse(val_prf_th1.ToString.Trim) < 13) Then
             MessageBox.Show("Kolom Tahun Buku 1 Harus Diisi 1 s.d. 12.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             txtTh1.Focus()
             txtTh1.SelectAll()
@@ -319,7 +319,7 @@ Public Class frmProfile
             txtTh2.Focus()
             txtTh2.SelectAll()
             Return False
-        ElseIf Not (Double.Parse(val_prf_th2.ToString.Trim) > 0 And Double.Parse(val_prf_th2.ToString.Trim) < 13) Then
+        ElseIf Not IsNumeric(val_prf_th2.ToString.Trim) OrElse Not (Double.Parse(val_prf_th2.ToString.Trim) > 0 And Double.Parse(val_prf_th2.ToString.Trim) < 13) Then
             MessageBox.Show("Kolom Tahun Buku 2 Harus Diisi 1 s.d. 12.", "Perhatian", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             txtTh2.Focus()
             txtTh2.SelectAll()
@@ -376,7 +376,7 @@ Public Class frmProfile
             Dim th2 As Double = Double.Parse(txtTh2.Text.Trim)
             ' On insert, the same timestamp text goes into both the created and the updated
             ' columns.
-            Dim waktu As String = Date.Now.ToString("dd/MM/yyyy hh:mm:ss")
+            Dim waktu As String = Date.Now.ToString("dd/MM/yyyy HH:mm:ss")
             If isFirstInsert = True Then
                 sql = "INSERT INTO ref_profile (npwp, nppkp, nama_wp_profile, tgl_pengukuhan, alamat, kode_pos," &
                       " telepon, merek_usaha, klu, nmpjspt, nmpemimpin, kota_wp, nofax, jabpemimpin, jabpjspt," &
@@ -652,7 +652,10 @@ Public Class frmProfile
         NUMBER_ONLY(e, False)
         ' Filling an empty box with "0" keeps the Double.Parse below from meeting empty text.
         ' Enter moves on only for a month from 1 to 12.
-        If txtTh1.Text.Trim = "" Then txtTh1.Text = "0"
+        If txtTh1.Text.Trim = "" Then
+            txtTh1.Text = "0"
+            txtTh1.SelectAll()
+        End If
         If e.KeyChar = Chr(Keys.Enter) And Double.Parse(txtTh1.Text) > 0 And _
            Double.Parse(txtTh1.Text) < 13 Then
             txtTh2.Focus()
@@ -662,7 +665,10 @@ Public Class frmProfile
     Private Sub txtTh2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTh2.KeyPress
         NUMBER_ONLY(e, False)
         ' Same rule as txtTh1: an empty box becomes "0", and Enter advances only for 1 to 12.
-        If txtTh2.Text.Trim = "" Then txtTh2.Text = "0"
+        If txtTh2.Text.Trim = "" Then
+            txtTh2.Text = "0"
+            txtTh2.SelectAll()
+        End If
         If e.KeyChar = Chr(Keys.Enter) And Double.Parse(txtTh2.Text) > 0 And _
             Double.Parse(txtTh2.Text) < 13 Then
             txtPenomoran.Focus()
