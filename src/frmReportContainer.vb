@@ -526,9 +526,9 @@ Public Class frmReportContainer
                 If dr("TGLSPT") = "01/01/1990" Then
                     Dim a As Date = Date.Now
                     ' Split on "/" into day, month and year for pTgl1, pTgl2 and pTgl3.
-                    i = Split(a.ToString("dd/MM/yyyy"), "/")
+                    i = Split(a.ToString("dd'/'MM'/'yyyy"), "/")
                 Else
-                    i = Split(Format(dr("TGLSPT"), "dd/MM/yyyy"), "/")
+                    i = Split(Format(dr("TGLSPT"), "dd'/'MM'/'yyyy"), "/")
                 End If
                 pTgl1.Values.Add(i(0))
                 pTgl2.Values.Add(i(1))
@@ -581,6 +581,8 @@ Public Class frmReportContainer
             ' Any failure, including a non-numeric id, bad split text or a missing column, is
             ' shown as a message instead of stopping the form.
             SHOW_ERROR("Failed (get_data). Message : " & ex.Message)
+        Finally
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         End Try
 
     End Sub
