@@ -92,6 +92,7 @@ Public Class frmReportContainerCry
             Case "R"
                 prepareDataR(errMsg, rdview)
         End Select
+        rdview.Close()
 
         If errMsg = "0" Then
             ReportViewer1.Refresh()
