@@ -84,6 +84,7 @@ Module mdlCommon
     Public Function F_LOGIN(ByVal uName As String, ByVal passWd As String, _
                             ByRef retMsg As String, ByRef errMsg As String, _
                             Optional ByVal gantiAfterLogin As Boolean = False) As Boolean
+        Dim DBReader As OleDbDataReader = Nothing
         Try
             Dim cComms As New common
             errMsg = "0"
@@ -92,7 +93,7 @@ Module mdlCommon
             DBCommand.CommandText = "SELECT upwd, uaktif, nm_user, nip_user, kdgroup FROM ref_user " & _
                                     "WHERE uname = ?"
             DBCommand.Parameters.AddWithValue("@uname", uName)
-            Dim DBReader As OleDbDataReader = DBCommand.ExecuteReader()
+            DBReader = DBCommand.ExecuteReader()
 
             If DBReader.HasRows Then
                 DBReader.Read()
@@ -136,6 +137,7 @@ Module mdlCommon
             Return F_LOGIN
         Catch ex As Exception
             errMsg = "DB command failed. Message : " & ex.Message
+            If DBReader IsNot Nothing AndAlso Not DBReader.IsClosed Then DBReader.Close()
             Return False
         End Try
     End Function
