@@ -195,7 +195,7 @@ Module mdlString
             Return Replace(str, ".", "")
         Catch ex As Exception
             SHOW_ERROR("Failed (group_digit). Message : " & ex.Message)
-            Return False
+            Return "0"
         End Try
     End Function
 
