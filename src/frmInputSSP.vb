@@ -125,7 +125,7 @@ Public Class frmInputSSP
                 params1 = V_ID_SPT_OPEN & ", " & jnsSSP & ", '" & kdmap & "', '" & kdJnsByr & "', '" & ntpn & "', " & jml & ", '" & tgl & "'"
             End If
             ' params2 finds the slip just written, which inputSSP deletes again when the induk
-            ' can't be updated.
+            ' can't be updated; an edited slip gets its old values back instead.
             params2 = "id_spt=" & V_ID_SPT_OPEN & " AND jns_ssp=" & jnsSSP & " AND ntpn='" & ntpn & "'"
 
             If cls.inputSSP(errMsg, editMode, params1, params2, idSSP) Then

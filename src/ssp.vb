@@ -35,9 +35,12 @@ Public Class ssp
         Try
             Dim cmd As New OleDbCommand, sqL As String
             cmd.Connection = V_CONN
+            Dim dtOld As New DataTable
             If isEdit = False Then
                 sqL = "INSERT INTO trx_ssp (id_spt, jns_ssp, kdmap, kd_jns_byr, ntpn, jumbayar, tglsetor) VALUES (" & params1 & ")"
             Else
+                Dim daOld As New OleDbDataAdapter("SELECT jns_ssp, kdmap, kd_jns_byr, ntpn, jumbayar, tglsetor FROM trx_ssp WHERE id=" & idEdit, V_CONN)
+                daOld.Fill(dtOld)
                 sqL = "UPDATE trx_ssp SET " & params1 & " WHERE id=" & idEdit
             End If
 
@@ -46,7 +49,19 @@ Public Class ssp
                 If Me.updateSSPInduk(errMsg, V_ID_SPT_OPEN) = True Then
                     Return True
                 Else 'back
-                    sqL = "DELETE FROM trx_ssp WHERE " & params2
+                    If isEdit = True AndAlso dtOld.Rows.Count > 0 Then
+                        sqL = "UPDATE trx_ssp SET jns_ssp=?, kdmap=?, kd_jns_byr=?, ntpn=?, jumbayar=?, tglsetor=? WHERE id=" & idEdit
+                        With dtOld.Rows(0)
+                            cmd.Parameters.AddWithValue("jns_ssp", .Item("jns_ssp"))
+                            cmd.Parameters.AddWithValue("kdmap", .Item("kdmap"))
+                            cmd.Parameters.AddWithValue("kd_jns_byr", .Item("kd_jns_byr"))
+                            cmd.Parameters.AddWithValue("ntpn", .Item("ntpn"))
+                            cmd.Parameters.AddWithValue("jumbayar", .Item("jumbayar"))
+                            cmd.Parameters.AddWithValue("tglsetor", .Item("tglsetor"))
+                        End With
+                    Else
+                        sqL = "DELETE FROM trx_ssp WHERE " & params2
+                    End If
                     Try
                         cmd.CommandText = sqL
                         cmd.ExecuteNonQuery()
@@ -65,9 +80,10 @@ Public Class ssp
     End Function
 
     Public Function updateSSPInduk(ByRef errMsg As String, idSPT As String) As Boolean
+        Dim daGetData As OleDbDataReader = Nothing
         Try
             errMsg = "0"
-            Dim cmd As New OleDbCommand, daGetData As OleDbDataReader
+            Dim cmd As New OleDbCommand
             cmd.Connection = V_CONN
             cmd.CommandText = "SELECT jns_ssp, tglsetor, ntpn, jumbayar FROM trx_ssp WHERE id_spt=" & idSPT & " ORDER BY jns_ssp, tglsetor DESC"
             daGetData = cmd.ExecuteReader
@@ -116,7 +132,7 @@ Public Class ssp
                 Else
                     jmlStth = (jmlPPN * 100) / V_TARIF_PPN
 
-                    sqL &= "iiijmla=" & jmlStth & ", iiijmlb=" & jmlPPN & ", "
+                    sqL &= "iiijmla=" & jmlStth.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", iiijmlb=" & jmlPPN.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                 End If
                 If booSSPPPhD = False Then
                     sqL &= "ivftgl='01/01/1990', ivfntpn='', "
@@ -141,6 +157,7 @@ Public Class ssp
             cmd.ExecuteNonQuery()
             Return True
         Catch ex As Exception
+            If daGetData IsNot Nothing AndAlso Not daGetData.IsClosed Then daGetData.Close()
             errMsg = "Message : " & ex.Message
             Return False
         End Try

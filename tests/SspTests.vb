@@ -125,7 +125,8 @@ Public Class SspTests
 
     <Fact>
     Public Sub SlipIsTakenBackWhenTheIndukCannotBeUpdated()
-        OpenSpt()
+        Dim id As String = OpenSpt()
+        TestDb.Exec("INSERT INTO trx_ssp (id_spt, jns_ssp, kdmap, kd_jns_byr, ntpn, jumbayar, tglsetor) VALUES (" & id & ", 2, '411221', '100', 'NTPNLAMA00000000', 500, '05/03/2012')")
         TestDb.Exec("DROP TABLE trx_induk_lamp")
         Using ui As New UI
             Dim d As New frmInputSSP
@@ -133,7 +134,17 @@ Public Class SspTests
             Fill(d, "411221", "100", "ABCD1234EFGH5678", "1000", New Date(2012, 3, 25))
             d.btSimpan.PerformClick()
             Assert.StartsWith("Save failed (save_ssp).", ui.Messages.Single)
-            Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM trx_ssp")))
+            Assert.Equal(1L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM trx_ssp")))
+            d.Close()
+
+            ' A slip that was changed gets its old values back.
+            d = New frmInputSSP
+            d.Show("2", True, TestDb.Scalar("SELECT id FROM trx_ssp").ToString)
+            d.txtJumBayar.Text = "2000"
+            d.btSimpan.PerformClick()
+            Assert.StartsWith("Save failed (save_ssp).", ui.Messages.Last)
+            Assert.Equal(500.0, CDbl(TestDb.Scalar("SELECT jumbayar FROM trx_ssp WHERE ntpn = 'NTPNLAMA00000000'")))
+            Assert.Equal(New Date(2012, 3, 5), CDate(TestDb.Scalar("SELECT tglsetor FROM trx_ssp")))
             d.Close()
         End Using
     End Sub
