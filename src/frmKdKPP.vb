@@ -48,7 +48,7 @@ Public Class frmKdKPP
             cmd.Parameters.AddWithValue("@npwp", npwp)
             cmd.Parameters.AddWithValue("@nppkp", nppkp)
             cmd.Parameters.AddWithValue("@user_update", V_U_NAME_LOGIN)
-            cmd.Parameters.AddWithValue("@date_update", Date.Now.ToString("dd/MM/yyyy hh:mm:ss"))
+            cmd.Parameters.AddWithValue("@date_update", Date.Now.ToString("dd/MM/yyyy HH:mm:ss"))
             If cmd.ExecuteNonQuery() > 0 Then
                 V_NPWP = npwp
                 SHOW_INFO("Data berhasil disimpan.")

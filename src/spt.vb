@@ -20,7 +20,7 @@ Public Class spt
             Dim cmd As New OleDbCommand
             Dim dRes As OleDbDataReader
             Dim idSPT, idLama As String
-            Dim tgl As String = Date.Now.ToString("dd/MM/yyyy hh:mm:ss")
+            Dim tgl As String = Date.Now.ToString("dd/MM/yyyy HH:mm:ss")
             cmd.Connection = V_CONN
 
             idSPT = getIdSPT(ms1, ms2, th, rev)
