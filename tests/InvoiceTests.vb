@@ -1,7 +1,7 @@
 ''' <summary>
-''' Invoices (issue 6), opened from frmMain's menu: the PK and PM lists and their input forms (J6,
-''' J7), attachments A and R (J11), invoice number counters (J23), VAT refund limit (J25); then
-''' the checks of the faktur class that the input forms rest on.
+''' Invoices, opened from frmMain's menu: the PK and PM lists and their input forms, attachments A
+''' and R, invoice number counters, VAT refund limit; then the checks of the faktur class that the
+''' input forms rest on.
 ''' </summary>
 Public Class InvoiceTests
 
@@ -63,7 +63,7 @@ Public Class InvoiceTests
         Return pk.txtDok0.Text & "." & pk.txtDok1.Text & "-" & pk.txtDok2.Text & "." & pk.txtDok3.Text
     End Function
 
-    ' ---- J6: Input Data > Pajak Keluaran ----
+    ' ---- Input Data > Pajak Keluaran ----
 
     <Fact>
     Public Sub OutputInvoiceIsAddedThroughTheList()
@@ -175,7 +175,7 @@ Public Class InvoiceTests
         End Using
     End Sub
 
-    ' ---- J7: Input Data > Daftar Pengembalian BKP dan Pembatalan JKP ----
+    ' ---- Input Data > Daftar Pengembalian BKP dan Pembatalan JKP ----
 
     <Fact>
     Public Sub ReturnIsAddedThroughTheList()
@@ -204,7 +204,7 @@ Public Class InvoiceTests
         End Using
     End Sub
 
-    ' ---- J11: SPT > Lampiran > 1111 A DM / 1111 R DM ----
+    ' ---- SPT > Lampiran > 1111 A DM / 1111 R DM ----
 
     <Fact>
     Public Sub AttachmentListsShowThePostedRowsOfTheOpenSpt()
@@ -239,7 +239,7 @@ Public Class InvoiceTests
         End Using
     End Sub
 
-    ' ---- J23: Tools > Referensi > Nomor Faktur ----
+    ' ---- Tools > Referensi > Nomor Faktur ----
 
     <Fact>
     Public Sub CountersGiveTheNextInvoiceNumber()
@@ -278,7 +278,7 @@ Public Class InvoiceTests
         End Using
     End Sub
 
-    ' ---- J25: Tools > Referensi > Batasan VAT Refund ----
+    ' ---- Tools > Referensi > Batasan VAT Refund ----
 
     <Fact>
     Public Sub VatRefundLimitIsSetAndChecked()

@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Threading
 
 ''' <summary>
-''' Issue 4: connect and log in (frmDbChoose, frmLogin), logout and Keluar, the profile
+''' Connect and log in (frmDbChoose, frmLogin), logout and Keluar, the profile
 ''' (frmProfile, frmKdKPP), users (frmTambahUser, frmPassword), frmInfo and the help.
 ''' </summary>
 Public Class LoginTests

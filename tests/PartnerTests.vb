@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Issue 8: the partners of ref_partner, listed, added and changed, and imported from a CSV file
+''' The partners of ref_partner, listed, added and changed, and imported from a CSV file
 ''' or from a database file of the 1107 program.
 ''' </summary>
 Public Class PartnerTests

@@ -1,6 +1,6 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
-''' <summary>Issue 10, J15: SPT > Cetak SPT (frmPrintForm -> frmReportContainer / frmReportContainerCry).</summary>
+''' <summary>SPT > Cetak SPT (frmPrintForm -> frmReportContainer / frmReportContainerCry).</summary>
 Public Class PrintTests
 
     ' A profile, the SPT of January 2024 (id 1, with its induk) and one of February 2023 (id 2).

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 7: the payment slips (trx_ssp) of the open SPT, and the induk that ssp keeps in step.
+''' The payment slips (trx_ssp) of the open SPT, and the induk that ssp keeps in step.
 ''' </summary>
 Public Class SspTests
 
