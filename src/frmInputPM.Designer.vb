@@ -529,7 +529,7 @@ Partial Class frmInputPM
         '
         Me.txtNPWP.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtNPWP.Location = New System.Drawing.Point(123, 36)
-        Me.txtNPWP.Mask = "00,000,000,0-000,000"
+        Me.txtNPWP.Mask = "00\.000\.000\.0-000\.000"
         Me.txtNPWP.Name = "txtNPWP"
         Me.txtNPWP.Size = New System.Drawing.Size(128, 21)
         Me.txtNPWP.TabIndex = 6

@@ -126,7 +126,7 @@ Partial Class frmInputPartner
         '
         Me.txtNPWP.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtNPWP.Location = New System.Drawing.Point(104, 13)
-        Me.txtNPWP.Mask = "00,000,000,0-000,000"
+        Me.txtNPWP.Mask = "00\.000\.000\.0-000\.000"
         Me.txtNPWP.Name = "txtNPWP"
         Me.txtNPWP.ReadOnly = True
         Me.txtNPWP.Size = New System.Drawing.Size(128, 21)

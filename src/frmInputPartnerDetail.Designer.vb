@@ -45,7 +45,7 @@ Partial Class frmInputPartnerDetail
         '
         Me.txtNPWP2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtNPWP2.Location = New System.Drawing.Point(180, 11)
-        Me.txtNPWP2.Mask = "000,000"
+        Me.txtNPWP2.Mask = "000\.000"
         Me.txtNPWP2.Name = "txtNPWP2"
         Me.txtNPWP2.Size = New System.Drawing.Size(52, 21)
         Me.txtNPWP2.TabIndex = 18
@@ -177,7 +177,7 @@ Partial Class frmInputPartnerDetail
         '
         Me.txtNPWP1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtNPWP1.Location = New System.Drawing.Point(104, 11)
-        Me.txtNPWP1.Mask = "00,000,000,0"
+        Me.txtNPWP1.Mask = "00\.000\.000\.0"
         Me.txtNPWP1.Name = "txtNPWP1"
         Me.txtNPWP1.ReadOnly = True
         Me.txtNPWP1.Size = New System.Drawing.Size(70, 21)

@@ -267,7 +267,7 @@ Partial Class frmProfile
         '
         Me.txtNPKP.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtNPKP.Location = New System.Drawing.Point(141, 54)
-        Me.txtNPKP.Mask = "##,###,###,#-###,###"
+        Me.txtNPKP.Mask = "##\.###\.###\.#-###\.###"
         Me.txtNPKP.Name = "txtNPKP"
         Me.txtNPKP.Size = New System.Drawing.Size(131, 21)
         Me.txtNPKP.TabIndex = 2
@@ -277,7 +277,7 @@ Partial Class frmProfile
         '
         Me.txtNPWP.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtNPWP.Location = New System.Drawing.Point(141, 6)
-        Me.txtNPWP.Mask = "##,###,###,#-###,###"
+        Me.txtNPWP.Mask = "##\.###\.###\.#-###\.###"
         Me.txtNPWP.Name = "txtNPWP"
         Me.txtNPWP.Size = New System.Drawing.Size(131, 21)
         Me.txtNPWP.TabIndex = 0

@@ -147,10 +147,15 @@ Public Class InvoiceTests
         End Using
     End Sub
 
-    ''' <summary>An NPWP not in ref_partner opens frmInputPartner; the partner entered there is used.</summary>
-    <Fact>
-    Public Sub UnknownPartnerIsEnteredOnTheSpot()
+    ''' <summary>An NPWP not in ref_partner opens frmInputPartner; the partner entered there is used,
+    ''' also where the machine's culture groups digits with commas.</summary>
+    <Theory>
+    <InlineData("id-ID")>
+    <InlineData("en-GB")>
+    Public Sub UnknownPartnerIsEnteredOnTheSpot(ByVal culture As String)
         Login()
+        Dim before = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
         Using ui As New UI
             Dim main As New frmMain
             main.Show()
@@ -169,6 +174,7 @@ Public Class InvoiceTests
                 name = pk.txtNamaWP.Text
             End Sub)
             d.btBaru.PerformClick()
+            Threading.Thread.CurrentThread.CurrentCulture = before
             Assert.Equal("03.333.333.7-333.000|CV BARU", partner & "|" & name)
             Assert.Equal("JL BARU", TestDb.Scalar("SELECT alamat_partner FROM ref_partner WHERE npwp_partner = '033333337333000' AND npwp_or_tin = 0"))
             main.Dispose()
